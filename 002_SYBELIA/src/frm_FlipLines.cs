@@ -481,6 +481,7 @@ namespace SYBELIA
                             if (mdl_GIS_EA_Globals.g_pMap.SelectionCount == 0)
                             {
                                 MessageBox.Show("Nothing Selected.");
+                                pEditor.StopOperation("Flip Lines To Match Flow"); // close the operation opened above before leaving
                                 return;
                             }
 
@@ -640,9 +641,9 @@ namespace SYBELIA
                             mdl_GIS_EA_Globals.ClearBarriers();
                             mdl_GIS_EA_Globals.ClearFlags();
                             // The COM enumerator and cursor are released on each pass so that none
-                            // pile up across substations.
-                            Marshal.ReleaseComObject(pSelEnumFeat);
-                            Marshal.ReleaseComObject(fCursor);
+                            // pile up across substations (only COM objects can be released).
+                            if (Marshal.IsComObject(pSelEnumFeat)) Marshal.ReleaseComObject(pSelEnumFeat);
+                            if (Marshal.IsComObject(fCursor)) Marshal.ReleaseComObject(fCursor);
                         }
 
                         //Stop Edit Operation

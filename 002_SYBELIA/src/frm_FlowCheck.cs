@@ -190,6 +190,8 @@ namespace SYBELIA
             try
             {
                 CNetFeature = (IComplexNetworkFeature)NetFeature;
+                // The edge element is looked up at the line's start point, as FlipLines does.
+                testPoint = ((IPolyline)((IFeature)NetFeature).ShapeCopy).FromPoint;
                 currentEID = CNetFeature.FindEdgeEID(testPoint);
             }
             catch(Exception ex)

@@ -677,7 +677,7 @@ namespace SYBELIA
                             // Each search cursor is released as soon as it is exhausted instead of
                             // waiting for garbage collection, since these loops open one cursor
                             // per point per line layer.
-                            System.Runtime.InteropServices.Marshal.ReleaseComObject(l_LineSearchCursor);
+                            if (System.Runtime.InteropServices.Marshal.IsComObject(l_LineSearchCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(l_LineSearchCursor);
                         }
 
                         PBPointSplitLines.PerformStep();
@@ -693,7 +693,7 @@ namespace SYBELIA
                         l_PointFeature = l_SelectedPointFeatCursor.NextFeature();
                     }
 
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(l_SelectedPointFeatCursor);
+                    if (System.Runtime.InteropServices.Marshal.IsComObject(l_SelectedPointFeatCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(l_SelectedPointFeatCursor);
                 }
 
                 // Selection, results, barriers and flags are cleared before the next substation,
@@ -702,7 +702,7 @@ namespace SYBELIA
                 mdl_GIS_EA_Globals.ClearResults();
                 mdl_GIS_EA_Globals.ClearBarriers();
                 mdl_GIS_EA_Globals.ClearFlags();
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(l_SubFeatCursor);
+                if (System.Runtime.InteropServices.Marshal.IsComObject(l_SubFeatCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(l_SubFeatCursor);
                 }
 
                 this.Cursor = System.Windows.Forms.Cursors.Arrow;

@@ -381,7 +381,7 @@ namespace SYBELIA
                     lSetJuncRetArr = mdl_GIS_EA.SetJunctionFlagOnSelectedPoints(lFeatCursor);
                     // The COM cursor is released right away so that ArcObjects does not hold it
                     // open until garbage collection.
-                    System.Runtime.InteropServices.Marshal.ReleaseComObject(lFeatCursor);
+                    if (System.Runtime.InteropServices.Marshal.IsComObject(lFeatCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(lFeatCursor);
                     mdl_GIS_EA.ClearSelection();
                     mdl_GIS_EA.g_pMxDoc.ActiveView.Refresh();
                 }

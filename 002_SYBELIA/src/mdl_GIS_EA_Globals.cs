@@ -447,10 +447,10 @@ namespace SYBELIA
                         }
                     }
                 }
-                // This trims to the exact count, so a map with no line layers gives an empty array
-                // rather than [""].
+                // This trims to the exact count; a map with no line layers gives [""], which the
+                // callers read as "none found".
                 Array.Resize(ref LayerNameArray, LayerNameArrayCount);
-                return LayerNameArray;
+                return LayerNameArrayCount == 0 ? new string[] { "" } : LayerNameArray;
             }
             catch (Exception err)
             {
@@ -506,10 +506,10 @@ namespace SYBELIA
                         }
                     }
                 }
-                // This trims to the exact count, so the result is empty when no simple junction
-                // layer exists.
+                // This trims to the exact count; with no simple junction layer the result is [""],
+                // which the callers read as "none found".
                 Array.Resize(ref LayerNameArray, LayerNameArrayCount);
-                return LayerNameArray;
+                return LayerNameArrayCount == 0 ? new string[] { "" } : LayerNameArray;
             }
             catch (Exception err)
             {

@@ -1669,8 +1669,15 @@ namespace SYBELIA
         internal virtual global::System.Windows.Forms.TextBox Txt_ConActiveCustomYes { get; set; }
         internal virtual global::System.Windows.Forms.Label Lbl_ConActiveCustomNo { get; set; }
         internal virtual global::System.Windows.Forms.Label Lbl_ConActiveCustomYes { get; set; }
+        /// <summary>
+        /// When checked, active status is read with the user's own yes and no words in the two
+        /// boxes below, not with default values.
+        /// </summary>
         internal virtual global::System.Windows.Forms.CheckBox Chk_ConActiveCustom { get; set; }
         internal virtual global::System.Windows.Forms.TextBox Txt_SectionNamePrefix { get; set; }
+        /// <summary>
+        /// When checked, the text in Txt_SectionNamePrefix is put in front of each section name.
+        /// </summary>
         internal virtual global::System.Windows.Forms.CheckBox Chk_SectionNamePrefix { get; set; }
         /// <summary>
         /// This group is the second page and shares its bounds with GB_MapFields.
@@ -1681,6 +1688,10 @@ namespace SYBELIA
         /// </summary>
         internal virtual global::System.Windows.Forms.Label Lbl_PBCreateSLD { get; set; }
         internal virtual global::System.Windows.Forms.Button Btn_ExportSLD { get; set; }
+        /// <summary>
+        /// Shows how far the build has got, since going through every consumer of a large layer can
+        /// take a while.
+        /// </summary>
         internal virtual global::System.Windows.Forms.ProgressBar PB_CreateSLD { get; set; }
         /// <summary>
         /// TextBox1 starts hidden and is not read-only.
@@ -1732,12 +1743,15 @@ namespace SYBELIA
         internal virtual global::System.Windows.Forms.Button Btn_ResetSetup { get; set; }
         internal virtual global::System.Windows.Forms.Button Btn_DeleteSetup { get; set; }
         /// <summary>
+        /// Datasets for setup values, temporary working rows and the main single-line diagram
+        /// tables; the grids below bind to them through the binding sources.
         /// No control in this form binds to DataSetCreateSLD1.
         /// </summary>
         internal DataSetCreateSLD DataSetCreateSLD1 { get; set; }
         internal virtual global::System.Windows.Forms.OpenFileDialog OpenFileDialogSetupPath { get; set; }
         internal virtual global::System.Windows.Forms.SaveFileDialog SaveFileDialog1 { get; set; }
         /// <summary>
+        /// Rows prepared before the single-line diagram is built.
         /// DT_PreSLD, DT_SLD, DT_Unique and DT_InactiveSLD all come from DataSetCreateSLDMain1.
         /// Their grids sit at x 649 and beyond, while the form's client width is 631, so they lie
         /// outside the visible area unless the form is widened.
@@ -1761,6 +1775,9 @@ namespace SYBELIA
         internal virtual global::System.Windows.Forms.DataGridViewTextBoxColumn DataGridViewTextBoxColumn9 { get; set; }
         internal virtual global::System.Windows.Forms.DataGridViewTextBoxColumn DataGridViewTextBoxColumn10 { get; set; }
         internal virtual global::System.Windows.Forms.DataGridViewTextBoxColumn DataGridViewTextBoxColumn11 { get; set; }
+        /// <summary>
+        /// Finished single-line diagram rows; these are what Btn_ExportSLD writes out.
+        /// </summary>
         internal global::System.Windows.Forms.BindingSource DT_SLDBindingSource { get; set; }
         /// <summary>
         /// DT_SLD splits each quantity into A_, B_ and C_ columns (for example A_kWh, B_kWh and
@@ -1791,11 +1808,16 @@ namespace SYBELIA
         internal virtual global::System.Windows.Forms.DataGridViewTextBoxColumn DataGridViewTextBoxColumn32 { get; set; }
         internal virtual global::System.Windows.Forms.DataGridViewTextBoxColumn DataGridViewTextBoxColumn33 { get; set; }
         /// <summary>
+        /// One column of distinct values, used to list what a chosen field holds.
         /// DT_Unique is shown with the single column Section.
         /// </summary>
         internal global::System.Windows.Forms.BindingSource DT_UniqueBindingSource { get; set; }
         internal virtual global::System.Windows.Forms.DataGridView DT_UniqueDataGridView { get; set; }
         internal virtual global::System.Windows.Forms.DataGridViewTextBoxColumn DataGridViewTextBoxColumn34 { get; set; }
+        /// <summary>
+        /// Keeps consumers whose active status marks them inactive, so they stay out of the main
+        /// diagram table.
+        /// </summary>
         internal global::System.Windows.Forms.BindingSource DT_InactiveSLDBindingSource { get; set; }
         /// <summary>
         /// DT_InactiveSLD uses the same eleven column names as DT_PreSLD, so a schema change to one

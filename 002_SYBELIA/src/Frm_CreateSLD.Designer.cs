@@ -9,8 +9,6 @@ namespace SYBELIA
 {
     public partial class Frm_CreateSLD : System.Windows.Forms.Form
     {
-        private System.ComponentModel.Container components = null;
-
         public Frm_CreateSLD()
         {
             InitializeComponent();
@@ -363,7 +361,7 @@ namespace SYBELIA
             if (userClickedOK == DialogResult.OK)
             {
                 string fileOpenPath = this.OpenFileDialogSetupPath.FileName;
-                int fileOpenSlash = fileOpenPath.LastIndexOf(@"\");
+                int fileOpenSlash = fileOpenPath.LastIndexOfAny(new[] { '\\', '/' }); // Mono dialogs give '/' paths
                 string saveToPath = Strings.Left(fileOpenPath, fileOpenSlash);
                 My.Settings.Default.CREATESLDPATH = saveToPath;
                 My.Settings.Default.Save();
@@ -572,7 +570,7 @@ namespace SYBELIA
             if (userClickedOK == DialogResult.OK)
             {
                 string fileOpenPath = this.SaveFileDialog1.FileName;
-                int fileOpenSlash = fileOpenPath.LastIndexOf(@"\");
+                int fileOpenSlash = fileOpenPath.LastIndexOfAny(new[] { '\\', '/' }); // Mono dialogs give '/' paths
                 string saveToPath = Strings.Left(fileOpenPath, fileOpenSlash);
                 My.Settings.Default.CREATESLDPATH = saveToPath;
                 My.Settings.Default.Save();
@@ -661,6 +659,7 @@ namespace SYBELIA
 
         private void CB_MapLayer_SelectedValueChanged(object sender, EventArgs e)
         {
+            if (this.CB_MapLayer.Text != "") CB_MapLayer_TextChanged(sender, e); // Mono raises no TextChanged for a DropDownList
             if (this.mLayerFlag == true)
             {
                 this.CB_MapLayer.Text = mMapLayer;

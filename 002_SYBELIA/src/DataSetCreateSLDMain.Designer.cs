@@ -17,6 +17,7 @@ namespace SYBELIA {
 
         public DataSetCreateSLDMain() {
             DataSetName = "DataSetCreateSLDMain";
+            CaseSensitive = true; // sections "s1" and "S1" stay apart, as in the grouping
             tableDT_PreSLD = AddConsumerTable("DT_PreSLD");
             tableDT_SLD = base.Tables.Add("DT_SLD");
             tableDT_SLD.Columns.Add("Section", typeof(string));

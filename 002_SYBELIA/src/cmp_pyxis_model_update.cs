@@ -1612,7 +1612,8 @@ namespace SYBELIA
         {
             Unknown,
             Successfull,
-            Failed
+            Failed,
+            Complete = Successfull // the name the form waits for
         }
 
         /// <summary>

@@ -221,7 +221,7 @@ namespace SYBELIA
 				string dir = OpenFileDialogSetup.FileName;
 				// Remembers the chosen file's folder as the next start directory. For
 				// "C:\s\a.sup", LastIndexOf gives 4 and Left keeps "C:\s".
-				int Char = dir.LastIndexOf("\\");
+				int Char = dir.LastIndexOfAny(new[] { '\\', '/' });
 				string lastPath = Strings.Left(dir, Char);
 				My.Settings.Default.SETUPPATH = lastPath;
 				My.Settings.Default.Save();
@@ -281,7 +281,7 @@ namespace SYBELIA
 			if ((HaveFile == System.Windows.Forms.DialogResult.OK))
 			{
 				string dir = SaveFileDialog1.FileName;
-				int Char = dir.LastIndexOf("\\");
+				int Char = dir.LastIndexOfAny(new[] { '\\', '/' });
 				string lastPath = Strings.Left(dir, Char);
 				My.Settings.Default.SETUPPATH = lastPath;
 				My.Settings.Default.Save();
@@ -762,7 +762,7 @@ namespace SYBELIA
 			if ((HaveFile == System.Windows.Forms.DialogResult.OK))
 			{
 				string dir = SaveFileDialog1.FileName;
-				int Char = dir.LastIndexOf("\\");
+				int Char = dir.LastIndexOfAny(new[] { '\\', '/' });
 				string lastPath = Strings.Left(dir, Char);
 				My.Settings.Default.SETUPTXTPATH = lastPath;
 				My.Settings.Default.Save();

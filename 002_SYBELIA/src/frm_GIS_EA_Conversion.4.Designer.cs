@@ -613,7 +613,7 @@ namespace SYBELIA
 			if( DialogResult == System.Windows.Forms.DialogResult.OK )
 			{
 				string TempFilePath = SaveFileDialog1.FileName;
-				int TempFileNameIndex = TempFilePath.LastIndexOf("\\");
+				int TempFileNameIndex = TempFilePath.LastIndexOfAny(new[] { '\\', '/' });
 				string TempFileDir = Strings.Left(TempFilePath, TempFileNameIndex);
 				My.Settings.Default.RECEQUIPPATH = TempFileDir;
 				My.Settings.Default.RECEQUIPFILEPATH = SaveFileDialog1.FileName;
@@ -743,7 +743,7 @@ namespace SYBELIA
 			if( DialogResult == System.Windows.Forms.DialogResult.OK )
 			{
 				string TempFilePath = SaveFileDialog1.FileName;
-				int TempFileNameIndex = TempFilePath.LastIndexOf("\\");
+				int TempFileNameIndex = TempFilePath.LastIndexOfAny(new[] { '\\', '/' });
 				string TempFileDir = Strings.Left(TempFilePath, TempFileNameIndex);
 				My.Settings.Default.EXPORTPATH = TempFileDir;
 				My.Settings.Default.Save();

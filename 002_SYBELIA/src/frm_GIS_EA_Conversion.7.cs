@@ -136,9 +136,9 @@ namespace SYBELIA {
 
             if (OpenFileDialogSetup.ShowDialog() == DialogResult.OK) {
                 string fFileName = OpenFileDialogSetup.FileName;
-                // The folder is everything before the last backslash and is saved as the next
-                // start folder. A name with no backslash gives -1 here.
-                int LastSlash = fFileName.LastIndexOf("\\");
+                // The folder is everything before the last backslash or slash and is saved as the
+                // next start folder. A name with neither gives -1 here.
+                int LastSlash = fFileName.LastIndexOfAny(new[] { '\\', '/' });
                 string fDir = Strings.Left(fFileName, LastSlash);
                 My.Settings.Default.RECEQUIPPATH = fDir;
                 My.Settings.Default.RECEQUIPFILEPATH = fFileName;

@@ -9,7 +9,7 @@ using System.IO;
 using System.Text.RegularExpressions;
 using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
-using cmp_pyxis_model_update;
+using static SYBELIA.cmp_pyxis_model_update;
 
 
 namespace SYBELIA
@@ -571,7 +571,7 @@ namespace SYBELIA
 
                 // Strips the file name so that only the folder is remembered as the next starting
                 // directory.
-                int index = filename.LastIndexOf(@"\");
+                int index = filename.LastIndexOfAny(new[] { '\\', '/' });
 
                 string path = Strings.Left(filename, index);
 

@@ -1018,7 +1018,7 @@ namespace SYBELIA
 			if (OpenFileDialogSEQ.ShowDialog() == DialogResult.OK)
 			{
 				string FileLoc = OpenFileDialogSEQ.FileName;
-				int j = FileLoc.LastIndexOf(@"\");
+				int j = FileLoc.LastIndexOfAny(new[] { '\\', '/' });
 				string FolderLoc = Strings.Left(FileLoc, j);
 				My.Settings.Default.EQUIPPATH = FolderLoc;
 				My.Settings.Default.Save();

@@ -91,7 +91,7 @@ namespace SYBELIA
         public static string[] g_RegArray = { "Reg Layer Name", "Reg Section ID", "Reg Phase Config" };
         public static string[] g_CapArray = { "Cap Layer Name", "Cap Section ID", "Cap Phase Config" };
         public static string[] g_XfmrArray = { "Xfmr Layer Name", "Xfmr Section ID", "Xfmr Phase Config" };
-        public static string[] g_SwitchArray = { "Sw Layer Name", "Sw Section ID", "Sw Phase Config" };
+        public static string[] g_SwitchArray = { "Sw Layer Name", "Sw Section ID", "Sw Phase Config", "Sw Equipment ID", "Sw Status", "Sw Schematic Order" };
         public static string[] g_ConArray = { "Con Layer Name", "Con Section ID", "Con Phase Config" };
 
         /// <summary>
@@ -112,8 +112,8 @@ namespace SYBELIA
         public static string g_pTitle;
         public static Microsoft.VisualBasic.MsgBoxStyle g_pStyle;
         public static Microsoft.VisualBasic.MsgBoxResult g_pNoValue;
-        public static string SYSTEMS_TO_UPDATE_XML = System.Windows.Forms.Application.UserAppDataPath + "Systems_To_Be_Updated.xml";
-        public static string PHASE_TRANSLATION_XML = System.Windows.Forms.Application.UserAppDataPath + "PhaseTranslation.xml";
+        public static string SYSTEMS_TO_UPDATE_XML = System.IO.Path.Combine(System.Windows.Forms.Application.UserAppDataPath, "Systems_To_Be_Updated.xml");
+        public static string PHASE_TRANSLATION_XML = System.IO.Path.Combine(System.Windows.Forms.Application.UserAppDataPath, "PhaseTranslation.xml");
 
         /// <summary>
         /// Maps a phase letter combination to its numeric code, 1 to 7. The match is exact, so

@@ -18,6 +18,8 @@ Namespace ESRI.ArcGIS.Carto
         Public Const FeatureLayerUID As String = "{E156D7E5-22AF-11D3-9F99-00C04F6BC78E}"
 
         Public ReadOnly TopLayers As New List(Of ILayer)
+        ''' <summary>The coded-value domains of the map's workspace (fields refer to them).</summary>
+        Public ReadOnly Domains As New List(Of CodedValueDomain)
         Private ReadOnly _display As New ScreenDisplay(Me)
 
         Public Sub New(name As String)

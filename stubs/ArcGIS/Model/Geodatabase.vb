@@ -141,6 +141,7 @@ Namespace ESRI.ArcGIS.StandIn
 
         Private ReadOnly _features As New SortedDictionary(Of Integer, Feature)
         Private _snapshot As List(Of Feature)
+        Private _snapshotEdited As List(Of Integer)
 
         Public Sub New(name As String, id As Integer, shapeType As esriGeometryType, featureType As esriFeatureType)
             Me.Name = name
@@ -280,6 +281,7 @@ Namespace ESRI.ArcGIS.StandIn
         ''' <summary>Remembers every feature (values and shapes) so an aborted operation can restore them.</summary>
         Public Sub TakeSnapshot()
             _snapshot = _features.Values.Select(Function(f) f.Copy()).ToList()
+            _snapshotEdited = EditedOIDs.ToList()
         End Sub
 
         Public Sub DropSnapshot()
@@ -301,6 +303,8 @@ Namespace ESRI.ArcGIS.StandIn
                 End If
                 f.CopyFrom(saved)
             Next
+            EditedOIDs.Clear()
+            EditedOIDs.UnionWith(_snapshotEdited)
             RaiseEvent Edited(Me, Nothing)
         End Sub
 

@@ -354,6 +354,30 @@ Namespace ESRI.ArcGIS.Geometry
             Return False
         End Function
 
+        ''' <summary>The point at a fraction (0..1) of a polyline's length, from its first vertex.</summary>
+        Public Shared Function PointAlong(line As PolylineClass, fraction As Double) As PointClass
+            Dim pts = line.Vertices.ToList()
+            If pts.Count = 0 Then Return Nothing
+            Dim total = 0.0
+            For i = 0 To pts.Count - 2
+                total += Distance(pts(i), pts(i + 1))
+            Next
+            Dim goal = Math.Max(0, Math.Min(1, fraction)) * total
+            For i = 0 To pts.Count - 2
+                Dim d = Distance(pts(i), pts(i + 1))
+                If goal <= d AndAlso d > 0 Then
+                    Dim t = goal / d
+                    Return New PointClass(pts(i).X + t * (pts(i + 1).X - pts(i).X), pts(i).Y + t * (pts(i + 1).Y - pts(i).Y))
+                End If
+                goal -= d
+            Next
+            Return pts(pts.Count - 1).Copy()
+        End Function
+
+        Public Shared Function Distance(a As IPoint, b As IPoint) As Double
+            Return Math.Sqrt((a.X - b.X) ^ 2 + (a.Y - b.Y) ^ 2)
+        End Function
+
         ''' <summary>Cuts a polyline at an interior point into the part before and the part after it.</summary>
         Public Shared Function SplitAt(line As PolylineClass, p As IPoint, ByRef before As PolylineClass, ByRef after As PolylineClass) As Boolean
             If Not InInterior(line, p) Then Return False

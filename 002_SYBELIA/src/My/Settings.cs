@@ -10,6 +10,16 @@ namespace SYBELIA.My
 
         public static Settings Default => defaultInstance;
 
+        /// <summary>
+        /// .NET saves a collection setting edited in place, Mono only one that was assigned (it keeps
+        /// the text it read): assign LastChosenModelElements to itself so its edits are saved on Mono too.
+        /// </summary>
+        public override void Save()
+        {
+            LastChosenModelElements = LastChosenModelElements;
+            base.Save();
+        }
+
         [UserScopedSetting, DefaultSettingValue("")]
         public string APPDIR { get => (string)this[nameof(APPDIR)]; set => this[nameof(APPDIR)] = value; }
 

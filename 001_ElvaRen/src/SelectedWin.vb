@@ -521,9 +521,8 @@ Public Class SelectedWin
             Next
             _ds.Tables(0).Rows.Add(_rw)
         Next
-        ' APPLICATION_DIR is shared, so this assignment also changes where the layer setup file is
-        ' read on the next selection change.
-        APPLICATION_DIR = "C:\Program Files\Contoso Power\WelvoFen1\"
+        ' Outage.xml goes to APPLICATION_DIR, the plug-in's folder that OnCreate set, next to the
+        ' layer setup file.
         ' The file is overwritten on every selection or filter change, and WriteSchema embeds the
         ' schema so the file can be read back with its column types.
         _ds.WriteXml(APPLICATION_DIR & OUTAGE_FILE, System.Data.XmlWriteMode.WriteSchema)
@@ -551,6 +550,7 @@ Public Class SelectedWin
 
     Private Sub SetupLayerSourceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SetupLayerSourceToolStripMenuItem.Click
         Dim _frm As New frm_setup_consumer_layer
+        _frm.m_app = m_app
         _frm.Show(New Win32HWNDWrapper(New System.IntPtr(m_app.hWnd))) 'sets parent to arcmap
     End Sub
 

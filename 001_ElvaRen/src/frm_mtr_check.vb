@@ -17,7 +17,7 @@ Imports System.Runtime.InteropServices
 ''' These are the COM class, interface and event IDs; changing them breaks existing registrations.
 ''' </summary>
 <ComClass("d329657a-d477-4b16-bb58-936c1bc210c7", "094a4131-2560-493f-94fe-f1716fd50d88", "a2cb7e37-9d4d-4ea0-8bd4-654f644a9e98")> _
-Public Class frm_mtr_check
+Partial Public Class frm_mtr_check
     Inherits System.Windows.Forms.Form
     Implements ESRI.ArcGIS.Framework.IDockableWindowDef
 
@@ -29,6 +29,9 @@ Public Class frm_mtr_check
     Private m_mxDocument As MxDocument
     Private m_arr(,) As String
 
+    Public m_maingrid As Long
+
+    Public m_ok_to_use As Boolean
 #End Region
 
     Public Sub write_csv(ByVal pth As String)

@@ -353,10 +353,9 @@ namespace SYBELIA
             this.splitContainer2.SuspendLayout();
             this.splitContainer3.SuspendLayout();
             this.splitContainer1.Orientation = Orientation.Horizontal;
-            this.splitContainer1.Location = new Point(0, Top0);
-            this.splitContainer1.Size = new Size(W, H - Top0);
+            this.splitContainer1.Size = new Size(W, H);
             this.splitContainer1.SplitterDistance = 220;
-            this.splitContainer1.Anchor = AnchorStyles.Top | AnchorStyles.Bottom | AnchorStyles.Left | AnchorStyles.Right;
+            this.splitContainer1.Dock = DockStyle.Fill;
             this.DataGridSTD = new DataGridView();
             this.DataGridSTD.Name = "DataGridSTD";
             this.DataGridSTD.AutoGenerateColumns = false;
@@ -384,15 +383,19 @@ namespace SYBELIA
             this.Btn_ExportSTDasXML = new Button();
             this.Btn_ExportSTDasXML.Name = "Btn_ExportSTDasXML";
             this.Btn_ExportSTDasXML.Text = "Export STD as XML...";
+            this.Btn_ExportSTDasXML.Size = new Size(180, 23);
             this.Btn_ExportSTDasXML.Click += new EventHandler(this.Btn_ExportSTDasXML_Click);
             this.toolStrip1.Items.AddRange(new ToolStripItem[] { toolStripButton1, new ToolStripControlHost(Btn_ExportSTDasXML), toolStripButton3 });
             this.splitContainer1.Panel1.Controls.Add(this.DataGridSTD);
             this.splitContainer1.Panel1.Controls.Add(this.toolStrip1);
             // systems to update (left, top) and phase translation (left, bottom)
-            this.splitContainer2.Dock = DockStyle.Fill;
+            this.splitContainer2.Size = new Size(W, H - 224);
             this.splitContainer2.SplitterDistance = W / 2;
-            this.splitContainer3.Dock = DockStyle.Fill;
+            this.splitContainer2.Dock = DockStyle.Fill;
             this.splitContainer3.Orientation = Orientation.Horizontal;
+            this.splitContainer3.Size = new Size(W / 2, H - 224);
+            this.splitContainer3.SplitterDistance = (H - 224) / 2;
+            this.splitContainer3.Dock = DockStyle.Fill;
             this.tbl_systemsDataGridView = new DataGridView();
             this.tbl_systemsDataGridView.Name = "tbl_systemsDataGridView";
             this.tbl_systemsDataGridView.AutoGenerateColumns = false;

@@ -593,9 +593,8 @@ Public Class SelectedWin
             Dim _dt As DataTable = Dv1.ToTable
 
             For Each _rw As DataRow In _dt.Rows
-                ' Rows filled from the map hold "<empty>" instead of DBNull, so this check only
-                ' skips nulls from other sources.
-                If Not IsDBNull(_rw("meterNum")) Then
+                ' Rows filled from the map hold "<empty>" where the consumer has no meter number.
+                If Not IsDBNull(_rw("meterNum")) AndAlso CStr(_rw("meterNum")) <> "<empty>" Then
                     ' The array grows one slot per meter, and _meternumcount holds the last used
                     ' index. If no row qualifies, _meterlist stays Nothing.
                     ReDim Preserve _meterlist(_meternumcount + 1)

@@ -119,7 +119,7 @@ Namespace My
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:18080/OD_OA.asmx")>  _
         Public ReadOnly Property ElvaRen_OD_OA_OD_OA() As String
             Get
                 Return CType(Me("ElvaRen_OD_OA_OD_OA"),String)

@@ -205,7 +205,7 @@ Public Class next_upstream
 
         Do While Not pRow Is Nothing
             lName = pFClayerEdgeFlag.Name
-            If lName = layer_nm Then
+            If UCase(lName) = UCase(layer_nm) Then
                 ' A DBNull value becomes an empty string.
                 If IsDBNull(pRow.Value(pRow.Fields.FindField(up_field))) Then
                     pFieldString = ""
@@ -286,13 +286,13 @@ ErrHandler:
 
     Public ReadOnly Property ResultEdges() As IEnumNetEID Implements ITraceTaskResults.ResultEdges
         Get
-            ResultEdges = Nothing
+            ResultEdges = m_pResultEdges
         End Get
     End Property
 
     Public ReadOnly Property ResultJunctions() As IEnumNetEID Implements ITraceTaskResults.ResultJunctions
         Get
-            ResultJunctions = Nothing
+            ResultJunctions = m_pResultJunctions
         End Get
     End Property
 

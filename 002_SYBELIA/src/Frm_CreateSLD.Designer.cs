@@ -425,6 +425,7 @@ namespace SYBELIA
                         // Go to Page 1
                         mCurrentPage = 1;
                         PageControl();
+                        return; // the reset dropped the setup rows read above
                     }
 
                     this.CB_SectionName.Text = dataRowMapFieldsSetup["SectionNameFld"].ToString();

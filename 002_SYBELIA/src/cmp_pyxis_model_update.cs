@@ -862,7 +862,7 @@ namespace SYBELIA
 				SqlComDeleteSystemModelElementTempHolder.ExecuteNonQuery();
 				SqlComDeleteXYDataTempholder.ExecuteNonQuery();
 				SqlCon1.Close();
-				Mycaller.BeginInvoke(new MethodInvoker(Mycaller.UpdateServerComplete));
+				Mycaller.Invoke(new MethodInvoker(Mycaller.UpdateServerComplete));
 			}
 
 			catch (Exception ex)

@@ -257,11 +257,10 @@ namespace SYBELIA
                     listView1.Items.Add(updatingItem);
                     listView1.Items.Add("");
                     listView1.Items[listView1.Items.Count - 1].EnsureVisible();
-                    // BeginInvoke runs TransferInNewModel on a thread-pool thread and returns at
-                    // once. The catch below covers only setting up and starting the call, not
-                    // errors raised during the transfer, and the wait cursor is reset straight
-                    // away.
-                    updateServer.BeginInvoke(CurrentSubstationList, null, null);
+                    // The transfer (and UpdateServerComplete after it) runs here and is waited for,
+                    // so the next system starts only when this one is on the server. Errors raised
+                    // during the transfer are shown by TransferInNewModel itself.
+                    updateServer.Invoke(CurrentSubstationList);
                 }
                 catch (Exception ex)
                 {
@@ -329,8 +328,8 @@ namespace SYBELIA
                 listView1.Items[listView1.Items.Count - 1].EnsureVisible();
 
                 // The restart flag comes from column 3 and the service URL from column 4 of the
-                // first grid row.
-                DataGridViewRow systemRow = tbl_systemsDataGridView.Rows[0];
+                // current system's grid row.
+                DataGridViewRow systemRow = tbl_systemsDataGridView.Rows[CurrentSystemNumber - 1];
                 if (Convert.ToBoolean(systemRow.Cells[3].Value))
                 {
                     ListViewItem restartingItem = new ListViewItem("Restarting Prediction Engine...");

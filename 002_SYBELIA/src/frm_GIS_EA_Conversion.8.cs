@@ -827,7 +827,7 @@ namespace SYBELIA
         {
 
             
-            foreach (DataRow Row in ds_Systems_To_Update.tbl_phase_translation.Rows)
+            foreach (DataRow Row in dsPhaseTranslation1.tbl_phase_translation.Rows)
             {
                 foreach (DataRow r in DataSetSTDfile1.tbl_STD.Rows)
                 {

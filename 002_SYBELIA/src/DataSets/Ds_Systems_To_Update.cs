@@ -11,6 +11,8 @@ namespace SYBELIA
         public Ds_Systems_To_Update()
         {
             tbl_systems = Add<DataRow>("tbl_systems", ("SQLInstance DatabaseName", typeof(string)), ("UpdateSystem RestartPredictionEngine", typeof(bool)), ("RestartURL", typeof(string)));
+            // A box the user leaves alone reads false, not DBNull (the form converts both flags with Convert.ToBoolean).
+            tbl_systems.Columns["UpdateSystem"].DefaultValue = tbl_systems.Columns["RestartPredictionEngine"].DefaultValue = false;
             tbl_phase_translation = Add<DataRow>("tbl_phase_translation", ("ExistingPhase TranslateTo", typeof(string)));
         }
     }

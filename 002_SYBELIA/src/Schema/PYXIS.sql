@@ -100,6 +100,15 @@ CREATE TABLE tbl_sectionalizing_devices (
     modelType varchar(50) NOT NULL
 )
 GO
+-- The device types whose downstream elements and consumers the update records (added once; the script may run again).
+INSERT INTO tbl_sectionalizing_devices (modelType) SELECT 'Substation' WHERE NOT EXISTS (SELECT 1 FROM tbl_sectionalizing_devices);
+INSERT INTO tbl_sectionalizing_devices (modelType) SELECT 'Recloser' WHERE NOT EXISTS (SELECT 1 FROM tbl_sectionalizing_devices WHERE modelType = 'Recloser');
+INSERT INTO tbl_sectionalizing_devices (modelType) SELECT 'Fuse' WHERE NOT EXISTS (SELECT 1 FROM tbl_sectionalizing_devices WHERE modelType = 'Fuse');
+INSERT INTO tbl_sectionalizing_devices (modelType) SELECT 'Sectionalizer' WHERE NOT EXISTS (SELECT 1 FROM tbl_sectionalizing_devices WHERE modelType = 'Sectionalizer');
+INSERT INTO tbl_sectionalizing_devices (modelType) SELECT 'OverCurrentDevice' WHERE NOT EXISTS (SELECT 1 FROM tbl_sectionalizing_devices WHERE modelType = 'OverCurrentDevice');
+INSERT INTO tbl_sectionalizing_devices (modelType) SELECT 'Switch' WHERE NOT EXISTS (SELECT 1 FROM tbl_sectionalizing_devices WHERE modelType = 'Switch');
+INSERT INTO tbl_sectionalizing_devices (modelType) SELECT 'Transformer' WHERE NOT EXISTS (SELECT 1 FROM tbl_sectionalizing_devices WHERE modelType = 'Transformer');
+GO
 
 -- AMR meters reported powered down (ElvaRen clears them all).
 CREATE TABLE tbl_pwrd_down_amr_devices (

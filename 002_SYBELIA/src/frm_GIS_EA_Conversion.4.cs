@@ -186,9 +186,9 @@ namespace SYBELIA
                     _Equip = GetCheckedEquip(); // Get String Array value of checked Equipment in Popup comboBox...
                     if (!((_Equip.Length == 0)))
                     {
-                        // When the first checked equipment entry is "Substations", no estimate is
-                        // made.
-                        if ((_Equip[0] != "Substations"))
+                        // When a checked entry has no layer in the setup, GetCheckedEquip returns
+                        // "Error" and no estimate is made.
+                        if ((_Equip[0] != "Error"))
                         {
                             bool P1_IsSelected = false;
                             bool P2_IsSelected = false;
@@ -227,12 +227,12 @@ namespace SYBELIA
                             // Get Array of substation junction feature oid and eid to trace from...
                             long[,] _FlaggedPts = mdl_GIS_EA_Globals.SetJunctionFlagOnSelectedPoints(_pSelFC_Subs);
                             // If Junction Flags Set, trace the Downstream junctions...
-                            if (Convert.ToBoolean(_FlaggedPts[0, 0] == 0))
+                            if (Convert.ToBoolean(_FlaggedPts[0, 0] != 0))
                             {
                                 // Trace the downstream junctions from the substation junctions, but don't zoom...
                                 mdl_GIS_EA_Globals.TraceDownstream(_FlaggedPts, false);
                                 Activate();
-                                System.Windows.Forms.Form.ActiveForm.Refresh();
+                                System.Windows.Forms.Form.ActiveForm?.Refresh();
                             }
                             else
                             {
@@ -243,7 +243,7 @@ namespace SYBELIA
                             }
 
                             // Release the substation Feature Cursor...
-                            System.Runtime.InteropServices.Marshal.ReleaseComObject(_pSelFC_Subs);
+                            if (System.Runtime.InteropServices.Marshal.IsComObject(_pSelFC_Subs)) System.Runtime.InteropServices.Marshal.ReleaseComObject(_pSelFC_Subs);
                             decimal _Seconds = 0;
                             // Each selected feature in a chosen layer adds 1/115 of a second, so
                             // 230 traced features give 2 seconds.
@@ -332,7 +332,7 @@ namespace SYBELIA
                                     long _TargLayCount = mdl_GIS_EA_Globals.GetSelectedFeatureCount(_TargetLayerNo);
                                     _Seconds = _Seconds + (decimal)(_TargLayCount / (double)_Speed);
                                 }
-                                else if ((_Equip[k] ?? "") == "Overcurrent Devices")
+                                else if ((_Equip[k] ?? "") == "Other Overcurrent Devices")
                                 {
                                     OCD_IsSelected = true;
                                     string _vLayerTag = GetSetupValue(mdl_GIS_EA_Globals.g_OCDArray[0]);
@@ -406,7 +406,7 @@ namespace SYBELIA
                             mdl_GIS_EA_Globals.ClearFlags();
                             // Refresh the map...
                             Activate();
-                            System.Windows.Forms.Form.ActiveForm.Refresh();
+                            System.Windows.Forms.Form.ActiveForm?.Refresh();
                             // The total in seconds is formatted as hh:mm:ss for the message.
                             string _HMS = FormatHMSFromSeconds(_Seconds);
                             Interaction.MsgBox("The Compile Data process will take approximately (hh:mm:ss) =>  " + _HMS + "  ", MsgBoxStyle.OkOnly, "Approximate Compile Time");
@@ -422,7 +422,7 @@ namespace SYBELIA
             {
                 Cursor = System.Windows.Forms.Cursors.Arrow;
                 Activate();
-                System.Windows.Forms.Form.ActiveForm.Refresh();
+                System.Windows.Forms.Form.ActiveForm?.Refresh();
             }
         }
     }

@@ -159,7 +159,7 @@ namespace SYBELIA
 						            mdl_GIS_EA_Globals.SelectOneFeatByOID(subOIDArray[i], subLyr);
 									  ESRI.ArcGIS.Geodatabase.IFeatureCursor pFCursor = (ESRI.ArcGIS.Geodatabase.IFeatureCursor)mdl_GIS_EA_Globals.GetSelectedInCursor1(subLyr);
 						    		    FillStdTblSub(pFCursor, vSubCol1Lyr, vSubCol2Lyr);
-									  System.Runtime.InteropServices.Marshal.ReleaseComObject(pFCursor);
+									  if (System.Runtime.InteropServices.Marshal.IsComObject(pFCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(pFCursor);
 
 									  // A second cursor over the same single-substation selection
 									  // feeds the junction flags. It stays open for the whole
@@ -188,7 +188,7 @@ namespace SYBELIA
 						    					    string vP1Col2Lyr = ParseOutLayerName(pC1Setup, 2);
 									              ESRI.ArcGIS.Geodatabase.IFeatureCursor fCursor = (ESRI.ArcGIS.Geodatabase.IFeatureCursor)mdl_GIS_EA_Globals.GetSelectedInCursor1(pc1Lyr);
 						    					      FillStdTblPC1(fCursor, vP1Col1Lyr, vP1Col2Lyr);
-									              System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
+									              if (System.Runtime.InteropServices.Marshal.IsComObject(fCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
 									          }
 						    			    }
 						    		    }
@@ -200,7 +200,7 @@ namespace SYBELIA
 						    					    string vP2Col2Lyr = ParseOutLayerName(pC2Setup, 2);
 									              ESRI.ArcGIS.Geodatabase.IFeatureCursor fCursor = (ESRI.ArcGIS.Geodatabase.IFeatureCursor)mdl_GIS_EA_Globals.GetSelectedInCursor1(pc2Lyr);
 						    					      FillStdTblPC2(fCursor, vP2Col1Lyr, vP2Col2Lyr);
-									              System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
+									              if (System.Runtime.InteropServices.Marshal.IsComObject(fCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
 									          }
 						    			    }
 						    		    }
@@ -218,7 +218,7 @@ namespace SYBELIA
 						    					    string vS1Col2Lyr = ParseOutLayerName(sC1Setup, 2);
 									              ESRI.ArcGIS.Geodatabase.IFeatureCursor fCursor = (ESRI.ArcGIS.Geodatabase.IFeatureCursor)mdl_GIS_EA_Globals.GetSelectedInCursor1(sc1Lyr);
 						    					      FillStdTblSC1(fCursor, vS1Col1Lyr, vS1Col2Lyr);
-									              System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
+									              if (System.Runtime.InteropServices.Marshal.IsComObject(fCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
 									          }
 						    			    }
 						    		    }
@@ -231,7 +231,7 @@ namespace SYBELIA
 						    					    string vS2Col2Lyr = ParseOutLayerName(sC2Setup, 2);
 									              ESRI.ArcGIS.Geodatabase.IFeatureCursor fCursor = (ESRI.ArcGIS.Geodatabase.IFeatureCursor)mdl_GIS_EA_Globals.GetSelectedInCursor1(sc2Lyr);
 						    					      FillStdTblSC2(fCursor, vS2Col1Lyr, vS2Col2Lyr);
-									              System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
+									              if (System.Runtime.InteropServices.Marshal.IsComObject(fCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
 									          }
 						    			    }
 						    		    }
@@ -244,7 +244,7 @@ namespace SYBELIA
 						    					    string vLdrCol2Lyr = ParseOutLayerName(lDRSetup, 2);
 									              ESRI.ArcGIS.Geodatabase.IFeatureCursor fCursor = (ESRI.ArcGIS.Geodatabase.IFeatureCursor)mdl_GIS_EA_Globals.GetSelectedInCursor1(ldrLyr);
 						    					      FillStdTblLdr(fCursor, vLdrCol1Lyr, vLdrCol2Lyr);
-									              System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
+									              if (System.Runtime.InteropServices.Marshal.IsComObject(fCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
 									          }
 						    			    }
 						    		    }
@@ -257,7 +257,7 @@ namespace SYBELIA
 						    					    string vRclCol2Lyr = ParseOutLayerName(rCLSetup, 2);
 									              ESRI.ArcGIS.Geodatabase.IFeatureCursor fCursor = (ESRI.ArcGIS.Geodatabase.IFeatureCursor)mdl_GIS_EA_Globals.GetSelectedInCursor1(rclLyr);
 						    					      FillStdTblRcl(fCursor, vRclCol1Lyr, vRclCol2Lyr);
-									              System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
+									              if (System.Runtime.InteropServices.Marshal.IsComObject(fCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
 									          }
 						    			    }
 						    		    }
@@ -270,7 +270,7 @@ namespace SYBELIA
 						    					    string vFuseCol2Lyr = ParseOutLayerName(fUSESetup, 2);
 									              ESRI.ArcGIS.Geodatabase.IFeatureCursor fCursor = (ESRI.ArcGIS.Geodatabase.IFeatureCursor)mdl_GIS_EA_Globals.GetSelectedInCursor1(fuseLyr);
 						    					      FillStdTblFuse(fCursor, vFuseCol1Lyr, vFuseCol2Lyr);
-									              System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
+									              if (System.Runtime.InteropServices.Marshal.IsComObject(fCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
 									          }
 						    			    }
 						    		    }
@@ -283,7 +283,7 @@ namespace SYBELIA
 						    					    string vSecCol2Lyr = ParseOutLayerName(sECSetup, 2);
 									              ESRI.ArcGIS.Geodatabase.IFeatureCursor fCursor = (ESRI.ArcGIS.Geodatabase.IFeatureCursor)mdl_GIS_EA_Globals.GetSelectedInCursor1(secLyr);
 						    					      FillStdTblSec(fCursor, vSecCol1Lyr, vSecCol2Lyr);
-									              System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
+									              if (System.Runtime.InteropServices.Marshal.IsComObject(fCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
 									          }
 						    			    }
 						    		    }
@@ -296,7 +296,7 @@ namespace SYBELIA
 						    					    string vOCDCol2Lyr = ParseOutLayerName(oCDSetup, 2);
 									              ESRI.ArcGIS.Geodatabase.IFeatureCursor fCursor = (ESRI.ArcGIS.Geodatabase.IFeatureCursor)mdl_GIS_EA_Globals.GetSelectedInCursor1(ocdLyr);
 						    					      FillStdTblOCD(fCursor, vOCDCol1Lyr, vOCDCol2Lyr);
-									              System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
+									              if (System.Runtime.InteropServices.Marshal.IsComObject(fCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
 									          }
 						    			    }
 						    		    }
@@ -309,7 +309,7 @@ namespace SYBELIA
 						    					    string vRegCol2Lyr = ParseOutLayerName(rEGSetup, 2);
 									              ESRI.ArcGIS.Geodatabase.IFeatureCursor fCursor = (ESRI.ArcGIS.Geodatabase.IFeatureCursor)mdl_GIS_EA_Globals.GetSelectedInCursor1(regLyr);
 						    					      FillStdTblReg(fCursor, vRegCol1Lyr, vRegCol2Lyr);
-									              System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
+									              if (System.Runtime.InteropServices.Marshal.IsComObject(fCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
 									          }
 						    			    }
 						    		    }
@@ -322,7 +322,7 @@ namespace SYBELIA
 						    					    string vCapCol2Lyr = ParseOutLayerName(cAPSetup, 2);
 									              ESRI.ArcGIS.Geodatabase.IFeatureCursor fCursor = (ESRI.ArcGIS.Geodatabase.IFeatureCursor)mdl_GIS_EA_Globals.GetSelectedInCursor1(capLyr);
 						    					      FillStdTblCap(fCursor, vCapCol1Lyr, vCapCol2Lyr);
-									              System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
+									              if (System.Runtime.InteropServices.Marshal.IsComObject(fCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
 									          }
 						    			    }
 						    		    }
@@ -335,7 +335,7 @@ namespace SYBELIA
 						    					    string vXfmrCol2Lyr = ParseOutLayerName(tRNSetup, 2);
 									              ESRI.ArcGIS.Geodatabase.IFeatureCursor fCursor = (ESRI.ArcGIS.Geodatabase.IFeatureCursor)mdl_GIS_EA_Globals.GetSelectedInCursor1(txfLyr);
 						    					      FillStdTblXfmr(fCursor, vXfmrCol1Lyr, vXfmrCol2Lyr);
-									              System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
+									              if (System.Runtime.InteropServices.Marshal.IsComObject(fCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
 									          }
 						    			    }
 						    		    }
@@ -348,7 +348,7 @@ namespace SYBELIA
 						    					    string vConCol2Lyr = ParseOutLayerName(cNSetup, 2);
 									              ESRI.ArcGIS.Geodatabase.IFeatureCursor fCursor = (ESRI.ArcGIS.Geodatabase.IFeatureCursor)mdl_GIS_EA_Globals.GetSelectedInCursor1(conLyr);
 						    					      FillStdTblCon(fCursor, vConCol1Lyr, vConCol2Lyr);
-									              System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
+									              if (System.Runtime.InteropServices.Marshal.IsComObject(fCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
 									          }
 						    			    }
 						    		    }
@@ -365,7 +365,7 @@ namespace SYBELIA
 					                        string vSwitchCol2Lyr = ParseOutLayerName(sWTSetup, 2);
 				                            ESRI.ArcGIS.Geodatabase.IFeatureCursor fCursor = (ESRI.ArcGIS.Geodatabase.IFeatureCursor)mdl_GIS_EA_Globals.GetSelectedInCursor1(swLyr);
 					                            FillStdTblSwitch(fCursor, vSwitchCol1Lyr, vSwitchCol2Lyr);
-				                            System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
+				                            if (System.Runtime.InteropServices.Marshal.IsComObject(fCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(fCursor);
 				                        }
 					                }
 
@@ -455,7 +455,7 @@ namespace SYBELIA
 						    		    // trace starts from nothing.
 						    		    mdl_GIS_EA_Globals.ClearSelection();
 						    		    mdl_GIS_EA_Globals.ClearFlags();
-						    		    System.Runtime.InteropServices.Marshal.ReleaseComObject(subSelCursor);
+						    		    if (System.Runtime.InteropServices.Marshal.IsComObject(subSelCursor)) System.Runtime.InteropServices.Marshal.ReleaseComObject(subSelCursor);
 						    		    mSubTracker = mSubTracker + 1;
 						    	      }
 				              Lbl_SubstationProgress.Text = "[Substations Complete; Finishing Up...]";
@@ -470,6 +470,7 @@ namespace SYBELIA
 						          }
 
 						          FillModelEquipTbl();
+						          FillMapEquipFromStdTbl();
 
 				                WizardControl1.NextButtonEnabled = true;
 				                // The compile is marked done and reconcile as not yet done, so

@@ -751,6 +751,31 @@ namespace SYBELIA
                 MessageBox.Show("Error: FillMapEquipTbl");
             }
         }
+
+        /// <summary>
+        /// Fills the reconcile page's map equipment and empty fields from the compiled rows: for each
+        /// equipment type, the section type (A2) and the name columns that ModifySTDEquipNames renames,
+        /// but X11, which holds the substation ID of every row. A device (type 10) goes to the device
+        /// group its name prefix stands for, else to "None".
+        /// </summary>
+        private void FillMapEquipFromStdTbl()
+        {
+            var typeColumns = new (int Type, string SectionType, string Columns)[] { (1, "1", "X9 X10 X12"), (2, "3", "X9 X10"),
+                (3, "9", "X9 X10"), (5, "5", "X10 X25 X26 X27"), (6, "4", "X12 X13 X14"), (7, "1", "X15"), (7, "3", "X15"), (7, "13", "X9"),
+                (8, "1", "X14"), (8, "3", "X14"), (9, "1", "X16"), (9, "3", "X16"), (9, "13", "X10"), (10, "10", "X9 X10") };
+            foreach (DataRow row in DataSetSTDfile1.tbl_STD.Rows)
+                foreach (var t in typeColumns)
+                    if (row["A2"].ToString() == t.SectionType)
+                        foreach (string column in t.Columns.Split(' '))
+                        {
+                            string sectionName = row["A1"].ToString(), equipName = row[column].ToString().Trim();
+                            int deviceGroup = t.Type != 10 ? 999 : sectionName.StartsWith("Rcl") ? 4 : sectionName.StartsWith("F") ? 5 : sectionName.StartsWith("SEC") ? 6 : 0;
+                            if (equipName == "")
+                                FillMapEmptyFieldsTbl(int.Parse(t.SectionType), sectionName, column, t.Type, deviceGroup);
+                            FillMapEquipTbl(sectionName, int.Parse(t.SectionType), t.Type, mdl_GIS_EA_Globals.g_EquipArray[t.Type], equipName, deviceGroup);
+                        }
+        }
+
         /// <summary>
         /// Every call adds a row; there is no duplicate check here. The counters below must hold an
         /// index for every equipType and deviceGroup passed in, or the method throws, since this

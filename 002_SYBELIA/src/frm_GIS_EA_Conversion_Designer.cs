@@ -296,8 +296,7 @@ namespace SYBELIA
 				// A SpatialReferenceEnvironment is created through its ProgID for each call. Code
 				// 4326 is the WGS 84 geographic system, so the projected X is longitude and Y is
 				// latitude.
-				Type typeFromProgID = Type.GetTypeFromProgID("esriGeometry.SpatialReferenceEnvironment");
-				object instance = Activator.CreateInstance(typeFromProgID);
+				object instance = Interaction.CreateObject("esriGeometry.SpatialReferenceEnvironment");
 				ISpatialReferenceFactory spatialReferenceFactory = (ISpatialReferenceFactory)instance;
 				IGeographicCoordinateSystem geographicCoordinateSystem = spatialReferenceFactory.CreateGeographicCoordinateSystem(4326);
 				IPoint point = new PointClass();

@@ -1,7 +1,8 @@
 ' Stands in for the ArcObjects utility network analysis extension (ESRI.ArcGIS.EditorExt): the current network,
 ' the network feature layers, junction/edge flags and barriers, disabled layers, trace settings and results.
-' PHASE-1 SKELETON: flags, barriers and disabled layers are held; network, barrier creation and results are
-' filled by the network helper (h1c).
+' Results are always shown as a selection: CreateSelection replaces the selection of every network layer with the
+' result features (the map raises SelectionChanged); ClearResults unselects them. Every change raises the
+' Application's StateChanged.
 Imports ESRI.ArcGIS.Carto
 Imports ESRI.ArcGIS.Display
 Imports ESRI.ArcGIS.EditorExt
@@ -69,15 +70,23 @@ Namespace ESRI.ArcGIS.StandIn
             End Get
         End Property
 
+        ''' <summary>The map's layers of the current network's feature classes, in map order (group layers descended).</summary>
+        Public ReadOnly Property NetworkLayers As List(Of FeatureLayer)
+            Get
+                If Network Is Nothing Then Return New List(Of FeatureLayer)
+                Return _app.Map.FeatureLayers.Where(Function(l) l.Class.GeometricNetwork Is Network).ToList()
+            End Get
+        End Property
+
         Public ReadOnly Property FeatureLayerCount As Integer Implements INetworkAnalysisExt.FeatureLayerCount
             Get
-                Throw New NotImplementedException()
+                Return NetworkLayers.Count
             End Get
         End Property
 
         Public ReadOnly Property FeatureLayer(index As Integer) As IFeatureLayer Implements INetworkAnalysisExt.FeatureLayer
             Get
-                Throw New NotImplementedException()
+                Return NetworkLayers(index)
             End Get
         End Property
 
@@ -175,28 +184,88 @@ Namespace ESRI.ArcGIS.StandIn
             _app.NotifyStateChanged()
         End Sub
 
+        ''' <summary>Element barriers from the barriers placed on the map; Nothing for a kind with none.</summary>
         Public Sub CreateElementBarriers(<Out()> ByRef junctionElementBarriers As INetElementBarriers, <Out()> ByRef edgeElementBarriers As INetElementBarriers) Implements INetworkAnalysisExtBarriers.CreateElementBarriers
-            Throw New NotImplementedException()
+            junctionElementBarriers = ElementBarriers(_junctionBarriers, esriElementType.esriETJunction)
+            edgeElementBarriers = ElementBarriers(_edgeBarriers.Cast(Of IFlagDisplay)(), esriElementType.esriETEdge)
         End Sub
 
+        Private Function ElementBarriers(placed As IEnumerable(Of IFlagDisplay), type As esriElementType) As INetElementBarriers
+            If Network Is Nothing OrElse Not placed.Any() Then Return Nothing
+            Dim b As New NetElementBarriersClass With {.ElementType = type, .Network = Network.Network}
+            For Each d In placed
+                Dim fid = d.FID
+                b.SetBarriers(d.FeatureClassID, 1, fid)
+            Next
+            Return b
+        End Function
+
+        ''' <summary>When true, CreateSelectionBarriers makes the selected network features barriers (off, as in
+        ''' ArcMap's trace options by default).</summary>
+        Public Property SelectedFeaturesAsBarriers As Boolean
+
+        ''' <summary>The selected features of the network layers as barriers, if SelectedFeaturesAsBarriers and
+        ''' any are selected; Nothing otherwise.</summary>
         Public Sub CreateSelectionBarriers(<Out()> ByRef selectionSetBarriers As ISelectionSetBarriers) Implements INetworkAnalysisExtBarriers.CreateSelectionBarriers
-            Throw New NotImplementedException()
+            selectionSetBarriers = Nothing
+            If Not SelectedFeaturesAsBarriers Then Return
+            Dim b As New SelectionSetBarriersClass
+            For Each l In NetworkLayers
+                For Each oid In l.SelectedOIDs
+                    b.Features.Add(New KeyValuePair(Of Integer, Integer)(l.Class.FeatureClassID, oid))
+                Next
+            Next
+            If b.Features.Count > 0 Then selectionSetBarriers = b
         End Sub
 
         ' ---- results ----
-        Public Property ResultsAsSelection As Boolean Implements INetworkAnalysisExtResults.ResultsAsSelection
+        ''' <summary>The features of the last results: class ID and OIDs.</summary>
+        Private ReadOnly _results As New Dictionary(Of Integer, HashSet(Of Integer))
 
+        Public Property ResultsAsSelection As Boolean = True Implements INetworkAnalysisExtResults.ResultsAsSelection
+
+        ''' <summary>Makes the features of the elements (either list may be Nothing) the results and the selection of
+        ''' the network layers (orphan junctions have no feature). Both lists are left reset.</summary>
         Public Sub CreateSelection(junctionEIDs As IEnumNetEID, edgeEIDs As IEnumNetEID) Implements INetworkAnalysisExtResults.CreateSelection
-            Throw New NotImplementedException()
+            If Network Is Nothing Then Throw New COMException("There is no current network", -2147467259)
+            Dim net = DirectCast(Network.Network, LogicalNetwork)
+            Dim orphans = DirectCast(Network, GeometricNetwork).OrphanClassID
+            _results.Clear()
+            For Each pair In {(junctionEIDs, esriElementType.esriETJunction), (edgeEIDs, esriElementType.esriETEdge)}
+                If pair.Item1 Is Nothing Then Continue For
+                pair.Item1.Reset()
+                For i = 1 To pair.Item1.Count
+                    Dim el As NetElement = If(pair.Item2 = esriElementType.esriETJunction, CType(net.Junction(pair.Item1.Next()), NetElement), net.Edge(pair.Item1.Next()))
+                    If el.ClassID = orphans Then Continue For
+                    If Not _results.ContainsKey(el.ClassID) Then _results(el.ClassID) = New HashSet(Of Integer)
+                    _results(el.ClassID).Add(el.OID)
+                Next
+                pair.Item1.Reset()
+            Next
+            For Each l In NetworkLayers
+                Dim oids As HashSet(Of Integer) = Nothing
+                l.SetSelection(If(_results.TryGetValue(l.Class.FeatureClassID, oids), oids, Enumerable.Empty(Of Integer)()), False)
+            Next
+            _app.Map.NotifySelectionChanged()
         End Sub
 
+        ''' <summary>Forgets the results and unselects their features.</summary>
         Public Sub ClearResults() Implements INetworkAnalysisExtResults.ClearResults
-            Throw New NotImplementedException()
+            If _results.Count > 0 Then
+                For Each l In NetworkLayers
+                    Dim oids As HashSet(Of Integer) = Nothing
+                    If _results.TryGetValue(l.Class.FeatureClassID, oids) Then l.SetSelection(l.SelectedOIDs.Where(Function(o) Not oids.Contains(o)).ToList(), False)
+                Next
+                _results.Clear()
+                _app.Map.NotifySelectionChanged()
+            End If
+            _app.NotifyStateChanged()
         End Sub
 
+        ''' <summary>The number of features in the last results.</summary>
         Public ReadOnly Property ResultFeatureCount As Integer Implements INetworkAnalysisExtResults.ResultFeatureCount
             Get
-                Throw New NotImplementedException()
+                Return _results.Values.Sum(Function(o) o.Count)
             End Get
         End Property
 

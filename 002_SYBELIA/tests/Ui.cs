@@ -50,6 +50,63 @@ namespace SYBELIA.Tests
             return shown;
         }
 
+        /// <summary>Runs the action; when it shows a modal form of type T, hands it to the user's part.</summary>
+        public static void WithDialog<T>(Action action, Action<T> user) where T : Form
+        {
+            var timer = new Timer { Interval = 50 };
+            timer.Tick += (s, e) =>
+            {
+                T dialog = Application.OpenForms.OfType<T>().FirstOrDefault(f => f.Visible && f.Modal);
+                if (dialog == null) return;
+                timer.Stop();
+                user(dialog);
+            };
+            timer.Start();
+            try { action(); }
+            finally { timer.Dispose(); }
+        }
+
+        /// <summary>The user picks the item of a combo box (a user's pick also commits it).</summary>
+        public static void Pick(ComboBox combo, string item)
+        {
+            combo.SelectedItem = item;
+            typeof(ComboBox).GetMethod("OnSelectionChangeCommitted", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(combo, new object[] { EventArgs.Empty });
+        }
+
+        /// <summary>The user ticks the node with the given text (anywhere in the tree).</summary>
+        public static void Tick(TreeView tree, string text)
+        {
+            TreeNode node = All(tree.Nodes).First(n => n.Text == text);
+            node.Checked = true;
+            typeof(TreeView).GetMethod("OnAfterCheck", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(tree, new object[] { new TreeViewEventArgs(node, TreeViewAction.ByMouse) });
+        }
+
+        private static IEnumerable<TreeNode> All(TreeNodeCollection nodes)
+        {
+            foreach (TreeNode n in nodes)
+            {
+                yield return n;
+                foreach (TreeNode c in All(n.Nodes)) yield return c;
+            }
+        }
+
+        public static T Find<T>(Form form, string name) where T : Control
+        {
+            return (T)form.Controls.Find(name, true).Single();
+        }
+
+        /// <summary>Steps 1-3 of the substation tools: the layer, its ID field, the substations; each step's Next button.</summary>
+        public static void ChooseSubstations(Form form, string layer, string field, params string[] subs)
+        {
+            Pick(Find<ComboBox>(form, "CbSubLayer"), layer);
+            Find<Button>(form, "BtnNextSubLayer").PerformClick();
+            Pick(Find<ComboBox>(form, "CbSubIDField"), field);
+            Find<Button>(form, "BtnNextSubIDField").PerformClick();
+            foreach (string sub in subs) Tick(Find<TreeView>(form, "TreeViewSub"), sub);
+            Control next = form.Controls.Find("BtnNextTreeViewSub", true).SingleOrDefault();
+            if (next != null) ((Button)next).PerformClick();
+        }
+
         private static object Field(object o, string name)
         {
             for (Type t = o.GetType(); t != null; t = t.BaseType)

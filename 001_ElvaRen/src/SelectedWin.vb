@@ -541,6 +541,8 @@ Public Class SelectedWin
 
         _frmrep.ReportViewer1.LocalReport.ReportEmbeddedResource = "ElvaRen.rp_trace_results.rdlc"
         ' The report binds to the filtered view, so it prints only the rows shown in the grid.
+        ' The binding source puts its own Filter on the view it is given (on Mono), so it takes Dv1's.
+        _frmrep.tbl_locations_affectedBindingSource.Filter = Dv1.RowFilter
         _frmrep.tbl_locations_affectedBindingSource.DataSource = Dv1
 
         _frmrep.Show(New Win32HWNDWrapper(New System.IntPtr(m_app.hWnd))) 'sets parent to arcmap

@@ -87,7 +87,7 @@ namespace ArcMapHost
             RefreshView();
         }
 
-        void RefreshView() { view.Text = MapFile.Describe(app).Replace("\n", Environment.NewLine); }
+        void RefreshView() { view.Text = MapFile.Describe(app).Replace("\n", Environment.NewLine); view.Select(0, 0); }
 
         void SaveMap()
         {
@@ -102,6 +102,16 @@ namespace ArcMapHost
             System.Windows.Forms.Application.EnableVisualStyles();
             var app = MapFile.Load(args[0]);
             var plugins = new List<string>(args); plugins.RemoveAt(0);
+            // A plug-in's own dependencies load from its folder, as ArcMap finds them beside the plug-in.
+            AppDomain.CurrentDomain.AssemblyResolve += (s, e) =>
+            {
+                foreach (var dll in plugins)
+                {
+                    var path = Path.Combine(Path.GetDirectoryName(Path.GetFullPath(dll)), new AssemblyName(e.Name).Name + ".dll");
+                    if (File.Exists(path)) return Assembly.LoadFrom(path);
+                }
+                return null;
+            };
             System.Windows.Forms.Application.Run(new HostForm(app, args[0], plugins));
             return 0;
         }

@@ -72,6 +72,7 @@ namespace ArcMapHost
                 {
                     var child = Control.FromHandle(new IntPtr(def.ChildHWND)) ?? def as Control;
                     shown = new Form { Text = caption, Width = 640, Height = 480 };
+                    if (child is Form f) { f.TopLevel = false; f.FormBorderStyle = FormBorderStyle.None; f.Visible = true; }
                     child.Dock = DockStyle.Fill;
                     shown.Controls.Add(child);
                     shown.FormClosing += (fs, fe) => { shown.Controls.Remove(child); };

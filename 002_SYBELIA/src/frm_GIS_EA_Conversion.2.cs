@@ -423,6 +423,7 @@ namespace SYBELIA
 					{
 						Interaction.MsgBox("The Setup File does not exist", MsgBoxStyle.OkOnly, "File Doesn't Exist");
 						TxtMapSetupFile.Text = "";
+						mCurrentSetupPath = "";
 						return;
 					}
 					// This sum is the row count a setup must have: one row per entry across all

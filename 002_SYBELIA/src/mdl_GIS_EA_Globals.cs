@@ -68,11 +68,11 @@ namespace SYBELIA
         public const int cConsectiontype = 13;
 
         /// <summary>
-        /// This is built in the static initializer, on first access to the class. APPDIR is joined
+        /// Read from APPDIR on every use, so it follows the APPDIR that OnCreate stores. APPDIR is joined
         /// without a separator, so it must already end in one. For example, "C:\App\" gives
         /// "C:\App\Setup Files\".
         /// </summary>
-        public static string g_pSetupFilesDirectory = My.Settings.Default.APPDIR + "Setup Files\\";
+        public static string g_pSetupFilesDirectory => My.Settings.Default.APPDIR + "Setup Files\\";
 
         /// <summary>
         /// These hold labels only. Each array lists the layer name first, then the section ID, then

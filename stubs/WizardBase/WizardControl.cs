@@ -116,8 +116,7 @@ namespace WizardBase
             step.Dock = DockStyle.Fill;
             step.Visible = false;
             stepPanel.Controls.Add(step);
-            if (currentStepIndex < 0)
-                CurrentStepIndex = 0;
+            CurrentStepIndex = Math.Max(currentStepIndex, 0); // shows the step; Next reads Finish only on the last one
         }
 
         private void GoToStep(int direction)

@@ -11,6 +11,7 @@ namespace SYBELIA
         public DataSetSetup()
         {
             DataTableSetup = Add<DataRow>("DataTableSetup", ("MapName Constant Value", typeof(string)), ("FieldOrConstant", typeof(bool)));
+            DataTableSetup.Columns["FieldOrConstant"].DefaultValue = false; // a new setup's rows read as values, not fields
             tbl_SetupPath = Add<DataRow>("tbl_SetupPath", ("Path", typeof(string)));
         }
     }

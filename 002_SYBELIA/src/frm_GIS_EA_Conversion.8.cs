@@ -424,7 +424,7 @@ namespace SYBELIA
 
         /// <summary>
         /// For each consumer section ("Con*") in the current substation, walks up SectionParent
-        /// links until it reaches a primary section ID starting with "#", then records that
+        /// links until it reaches a primary section ID starting with "PC", then records that
         /// consumer/primary pair in tbl_ConToPC.
         /// </summary>
         private void CompileConToPC()
@@ -458,7 +458,7 @@ namespace SYBELIA
                             dataRow = DataViewCoords[intRowIndex];
                             parentID = dataRow["SectionParent"].ToString();
                             // Loop until we have the first PC parent, up to 25 levels
-                            for (int i = 1; i <= 25 && !LikeOperator.LikeString(parentID, "#*", CompareMethod.Binary); i++)
+                            for (int i = 1; i <= 25 && !LikeOperator.LikeString(parentID, "PC*", CompareMethod.Binary); i++)
                             {
                                 int intRow; DataRowView drv;
                                 intRow = DataViewCoords.Find(parentID);
@@ -470,9 +470,9 @@ namespace SYBELIA
                                 parentID = drv["SectionParent"].ToString();
                             }
 
-                            // Only chains that actually reached a "#" section are recorded; capped
+                            // Only chains that actually reached a "PC" section are recorded; capped
                             // or broken chains add nothing.
-                            if (LikeOperator.LikeString(parentID, "#*", CompareMethod.Binary))
+                            if (LikeOperator.LikeString(parentID, "PC*", CompareMethod.Binary))
                             {
                                 DataRowView newRow = DataViewConToPC.AddNew();
                                 newRow["SubTracker"] = mSubTracker.ToString();

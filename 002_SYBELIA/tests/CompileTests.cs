@@ -83,6 +83,7 @@ namespace SYBELIA.Tests
             {
                 Tick(w.TreeViewSubs, "S1");
                 Tick(w.TreeViewSelectEquip, "Substations", "Primary Conductors (1)", "Fuses", "Consumers");
+                w.Chk_ConToPC.Checked = true;
                 Assert.Empty(Ui.Answering(() => w.WriteSTDButton.PerformClick()));
 
                 var rows = Rows(w);
@@ -93,6 +94,7 @@ namespace SYBELIA.Tests
                 DataRow mid = w.DataSetMPTfile1.Tbl_MPT.Rows.Cast<DataRow>().Single();
                 Assert.Equal(("PC1L1", -90.095, 30.002), ((string)mid["SectionName"], (double)mid["MidPointX"], (double)mid["MidPointY"]));
                 Assert.False(w.Btn_MissingParents.Visible);
+                Assert.Equal(new object[] { "1", "PC1L2", "ConC1" }, w.DataSetSTDfile1.tbl_ConToPC.Rows.Cast<DataRow>().Single().ItemArray.Take(3));
 
                 // Both substations, consumers left out: L6 (against the flow) has no parent.
                 Tick(w.TreeViewSubs, "S1", "S2");

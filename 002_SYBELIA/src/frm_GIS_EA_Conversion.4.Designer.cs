@@ -12,6 +12,7 @@ namespace SYBELIA
 			var destinationNode = TreeViewModelEquip.GetNodeAt(pt);
 			System.Windows.Forms.TreeNode insertedNode = null;
 			int j = 0;
+			if( destinationNode == null || destinationNode.Parent == null ) return; // dropped on the root or beside the nodes
 
 			if( e.Effect == System.Windows.Forms.DragDropEffects.Move )
 			{
@@ -131,6 +132,7 @@ namespace SYBELIA
 			var destinationNode = TreeViewUnresolvedEquip.GetNodeAt(pt);
 			System.Windows.Forms.TreeNode insertedNode;
 			int j = 0;
+			if( destinationNode == null ) return; // dropped beside the nodes
 
 			if( e.Effect == System.Windows.Forms.DragDropEffects.Move )
 			{

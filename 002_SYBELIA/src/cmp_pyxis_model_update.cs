@@ -462,10 +462,10 @@ namespace SYBELIA
 			catch (Exception ex)
 			{
 				MessageBox.Show(ex.Message);
-				ProcessedElementsDataset = null;
+				dsReturnDataset = null;
 			}
-			// The result is published and the form is notified on its own thread through
-			// BeginInvoke.
+			// The result (null after a failure) is published and the form is notified on its own
+			// thread through BeginInvoke.
 			ProcessedElementsDataset = dsReturnDataset;
 			Mycaller.BeginInvoke(new MethodInvoker(Mycaller.TranslateDatasetComplete));
 		}

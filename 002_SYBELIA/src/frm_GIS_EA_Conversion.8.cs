@@ -616,6 +616,7 @@ namespace SYBELIA
             // saves what is currently on screen.
             this.Validate();
             ds_Systems_To_Update.WriteXml(mdl_GIS_EA_Globals.SYSTEMS_TO_UPDATE_XML);
+            dsPhaseTranslation1.WriteXml(mdl_GIS_EA_Globals.PHASE_TRANSLATION_XML);
         }
         #endregion
         private void toolStripButton4_Click(System.Object sender, System.EventArgs e)
@@ -631,6 +632,7 @@ namespace SYBELIA
            
             this.Validate();
             ds_Systems_To_Update.WriteXml(mdl_GIS_EA_Globals.SYSTEMS_TO_UPDATE_XML);
+            dsPhaseTranslation1.WriteXml(mdl_GIS_EA_Globals.PHASE_TRANSLATION_XML);
 
         }
 

@@ -145,6 +145,11 @@ namespace SYBELIA
 					StatusLabel.Text = "Ready";
 					StatusLabel.ForeColor = Color.Black;
 				}
+			} else if (++CurrentSystemNumber <= tbl_systemsDataGridView.Rows.Count) {
+				MainEntryPoint();
+			} else {
+				StatusLabel.Text = "Ready";
+				StatusLabel.ForeColor = Color.Black;
 			}
 		}
 

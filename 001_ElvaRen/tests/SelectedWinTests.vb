@@ -5,24 +5,9 @@ Imports System.Windows.Forms
 ' SelectedWin's toolbar jobs against the stand-in servers that .ci/run starts (AMR_TEST_URL, AMR_TEST_LOG, PYXIS_TEST_SQL).
 Public Class SelectedWinTests
 
-    ' Clicks the button and closes the MsgBox it shows (under Mono a MessageBoxForm in Application.OpenForms); returns its text.
+    ' Clicks the button and closes the MsgBox it shows; returns its text.
     Private Shared Function ClickAndCloseMsgBox(button As ToolStripButton) As String
-        Dim shown As String = Nothing
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick,
-            Sub()
-                Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
-                If box Is Nothing Then Return
-                shown = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
-                box.Close()
-            End Sub
-        timer.Start()
-        Try
-            button.PerformClick()
-        Finally
-            timer.Dispose()
-        End Try
-        Return shown
+        Return Answering(DialogResult.OK, AddressOf button.PerformClick).LastOrDefault()
     End Function
 
     Private Shared Function Env(name As String) As String

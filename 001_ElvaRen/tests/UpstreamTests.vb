@@ -28,27 +28,6 @@ Public Class UpstreamTests
         Return MapFile.Load(file)
     End Function
 
-    ' Runs the action and answers each MsgBox it shows (under Mono a MessageBoxForm in Application.OpenForms) with
-    ' the button of the given result; returns the texts shown.
-    Private Shared Function Answering(answer As DialogResult, action As Action) As List(Of String)
-        Dim shown As New List(Of String)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick,
-            Sub()
-                Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible)
-                If box Is Nothing Then Return
-                shown.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
-                box.DialogResult = answer
-            End Sub
-        timer.Start()
-        Try
-            action()
-        Finally
-            timer.Dispose()
-        End Try
-        Return shown
-    End Function
-
     Private Shared Function OpenMeterCheck(app As ESRI.ArcGIS.Framework.Application, originLayer As String) As ElvaRen.frm_mtr_check
         Dim win As New ElvaRen.frm_mtr_check
         win.OnCreate(app)

@@ -10,6 +10,9 @@ namespace SYBELIA
         public Frm_MissingParents()
         {
             InitializeComponent();
+            // The grid's window exists before the caller binds it: Mono builds the columns again when it creates the
+            // window, which would drop the caller's shaping on Show.
+            _ = this.DGV_MissingParents.Handle;
         }
 
         private void InitializeComponent()

@@ -53,92 +53,92 @@ namespace SYBELIA
 
         public UpdateCompleteState SubstationProcessingStatus
         {
-            get { return el; }
-            set { el = value; }
+            get { return mSubstationUpdateState; }
+            set { mSubstationUpdateState = value; }
         }
 
         public UpdateCompleteState RecloserProcessingStatus
         {
-            get { return em; }
-            set { em = value; }
+            get { return mRecloserUpdateState; }
+            set { mRecloserUpdateState = value; }
         }
 
         public UpdateCompleteState FuseProcessingStatus
         {
-            get { return en; }
-            set { en = value; }
+            get { return mFuseUpdateState; }
+            set { mFuseUpdateState = value; }
         }
 
         public UpdateCompleteState SectionalizerProcessingStatus
         {
-            get { return eo; }
-            set { eo = value; }
+            get { return mSectionalizerUpdateState; }
+            set { mSectionalizerUpdateState = value; }
         }
 
         public UpdateCompleteState OverCurrentDeviceProcessingStatus
         {
-            get { return ep; }
-            set { ep = value; }
+            get { return mOverCurrentDeviceUpdateState; }
+            set { mOverCurrentDeviceUpdateState = value; }
         }
 
         public UpdateCompleteState SwitchProcessingStatus
         {
-            get { return eq; }
-            set { eq = value; }
+            get { return mSwitchUpdateState; }
+            set { mSwitchUpdateState = value; }
         }
 
         public UpdateCompleteState TransformerProcessingStatus
         {
-            get { return er; }
-            set { er = value; }
+            get { return mTransformerUpdateState; }
+            set { mTransformerUpdateState = value; }
         }
 
         public UpdateCompleteState PrimaryLine1ProcessingStatus
         {
-            get { return es; }
-            set { es = value; }
+            get { return mPrimaryLine1UpdateState; }
+            set { mPrimaryLine1UpdateState = value; }
         }
 
         public UpdateCompleteState PrimaryLine2ProcessingStatus
         {
-            get { return et; }
-            set { et = value; }
+            get { return mPrimaryLine2UpdateState; }
+            set { mPrimaryLine2UpdateState = value; }
         }
 
         public UpdateCompleteState SecondaryLine1ProcessingStatus
         {
-            get { return eu; }
-            set { eu = value; }
+            get { return mSecondaryLine1UpdateState; }
+            set { mSecondaryLine1UpdateState = value; }
         }
 
         public UpdateCompleteState SecondaryLine2ProcessingStatus
         {
-            get { return ev; }
-            set { ev = value; }
+            get { return mSecondaryLine2UpdateState; }
+            set { mSecondaryLine2UpdateState = value; }
         }
 
         public UpdateCompleteState LeaderProcessingStatus
         {
-            get { return ew; }
-            set { ew = value; }
+            get { return mLeaderUpdateState; }
+            set { mLeaderUpdateState = value; }
         }
 
         public UpdateCompleteState RegulatorProcessingStatus
         {
-            get { return ex; }
-            set { ex = value; }
+            get { return mRegulatorUpdateState; }
+            set { mRegulatorUpdateState = value; }
         }
 
         public UpdateCompleteState CapacitorProcessingStatus
         {
-            get { return ey; }
-            set { ey = value; }
+            get { return mCapacitorUpdateState; }
+            set { mCapacitorUpdateState = value; }
         }
 
         public UpdateCompleteState ConsumerProcessingStatus
         {
-            get { return ez; }
-            set { ez = value; }
+            get { return mConsumerUpdateState; }
+            set { mConsumerUpdateState = value; }
         }
 
         public string CurrentSQLinstance

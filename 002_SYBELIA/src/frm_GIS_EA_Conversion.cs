@@ -691,26 +691,26 @@ namespace SYBELIA
         /// </summary>
         public cmp_pyxis_model_update TranslateData = new cmp_pyxis_model_update();
         /// <summary>
-        /// There is one state field per updater above, in the same order. UpdateCompleteState is
+        /// There is one state field per updater above, named to match. UpdateCompleteState is
         /// available without qualification through the using static import of
         /// cmp_pyxis_model_update. Adding a new equipment updater means adding its state field as
         /// well.
         /// </summary>
-        UpdateCompleteState el; // SubstationProcessingStatus
-        UpdateCompleteState em; // RecloserProcessingStatus
-        UpdateCompleteState en; // FuseProcessingStatus
-        UpdateCompleteState eo; // SectionalizerProcessingStatus
-        UpdateCompleteState ep; // OverCurrentDeviceProcessingStatus
-        UpdateCompleteState eq; // SwitchProcessingStatus
-        UpdateCompleteState er; // TransformerProcessingStatus
-        UpdateCompleteState es; // PrimaryLine1ProcessingStatus
-        UpdateCompleteState et; // PrimaryLine2ProcessingStatus
-        UpdateCompleteState eu; // SecondaryLine1ProcessingStatus
-        UpdateCompleteState ev; // SecondaryLine2ProcessingStatus
-        UpdateCompleteState ew; // LeaderProcessingStatus
-        UpdateCompleteState ex; // RegulatorProcessingStatus
-        UpdateCompleteState ey; // CapacitorProcessingStatus
-        UpdateCompleteState ez; // ConsumerProcessingStatus
+        UpdateCompleteState mSubstationUpdateState;
+        UpdateCompleteState mRecloserUpdateState;
+        UpdateCompleteState mFuseUpdateState;
+        UpdateCompleteState mSectionalizerUpdateState;
+        UpdateCompleteState mOverCurrentDeviceUpdateState;
+        UpdateCompleteState mSwitchUpdateState;
+        UpdateCompleteState mTransformerUpdateState;
+        UpdateCompleteState mPrimaryLine1UpdateState;
+        UpdateCompleteState mPrimaryLine2UpdateState;
+        UpdateCompleteState mSecondaryLine1UpdateState;
+        UpdateCompleteState mSecondaryLine2UpdateState;
+        UpdateCompleteState mLeaderUpdateState;
+        UpdateCompleteState mRegulatorUpdateState;
+        UpdateCompleteState mCapacitorUpdateState;
+        UpdateCompleteState mConsumerUpdateState;
         /// <summary>
         /// These strings start as null until an update assigns them, so any display of them has to
         /// allow for that.

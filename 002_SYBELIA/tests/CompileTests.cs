@@ -107,7 +107,11 @@ namespace SYBELIA.Tests
                 Assert.True(w.Btn_MissingParents.Visible);
                 w.Btn_MissingParents.PerformClick();
                 using (var missing = Application.OpenForms.OfType<Frm_MissingParents>().Single())
+                {
                     Assert.Equal(new[] { "PC1L6" }, missing.DGV_MissingParents.Rows.Cast<DataGridViewRow>().Select(r => r.Cells["A1"].Value));
+                    Assert.Equal(new[] { "A0", "Section ID", "Phase", "Parent ID", "Lat", "Long" },
+                        missing.DGV_MissingParents.Columns.Cast<DataGridViewColumn>().Where(c => c.Visible).OrderBy(c => c.DisplayIndex).Select(c => c.HeaderText));
+                }
 
                 string xml = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() + ".xml");
                 w.WizardControl1.CurrentStepIndex = 5;

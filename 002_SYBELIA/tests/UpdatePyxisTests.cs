@@ -98,6 +98,7 @@ namespace SYBELIA.Tests
             using (var con = new SqlConnection("data source=" + source + ";initial catalog=PYXIS;user id=tester;password=x"))
             using (var cmd = new SqlCommand(sql, con))
             {
+                if (sql.Contains("@s")) cmd.Parameters.AddWithValue("@s", Substation);
                 con.Open();
                 var rows = new List<object[]>();
                 using (var r = cmd.ExecuteReader())
@@ -119,19 +120,19 @@ namespace SYBELIA.Tests
                 Assert.Empty(RunUpdate(wizard, 2));
             }
 
-            string where = " WHERE SubstationID = '" + Substation + "'";
+            string where = " WHERE SubstationID = @s";
             var elements = Query(sql, "SELECT e.modelType, e.mapID, e.downStreamPhase, p.mapID FROM tbl_system_model_elements e"
-                + " LEFT JOIN tbl_system_model_elements p ON p.ID = e.parentID WHERE e.SubstationID = '" + Substation + "'");
+                + " LEFT JOIN tbl_system_model_elements p ON p.ID = e.parentID WHERE e.SubstationID = @s");
             Assert.Equal(new[] { "Consumer:101:A<SC1S1", "Consumer:102:A<1", "Consumer:201:B<2", "Fuse:7:A<PC1L2", "PrimaryLine:PC1L1:ABC<10",
                 "PrimaryLine:PC1L2:ABC<3", "Recloser:3:ABC<PC1L1", "SecondaryLine:SC1S1:A<1", "Substation:10:ABC<", "Transformer:1:A<7", "Transformer:2:B<PC1L2" },
                 elements.Select(e => e[0] + ":" + e[1] + ":" + e[2] + "<" + e[3]).OrderBy(e => e, StringComparer.Ordinal));
             var children = Query(sql, "SELECT d.mapID, COUNT(*) FROM tbl_element_children_per_element c JOIN tbl_system_model_elements d ON d.ID = c.deviceID"
-                + " WHERE c.SubstationID = '" + Substation + "' GROUP BY d.mapID ORDER BY d.mapID");
+                + " WHERE c.SubstationID = @s GROUP BY d.mapID ORDER BY d.mapID");
             Assert.Equal("1:2 10:7 2:1 3:6 7:3 PC1L1:7 PC1L2:6", string.Join(" ", children.Select(c => c[0] + ":" + c[1])));
             var xy = Query(sql, "SELECT LocationID FROM tbl_X_Y_Data" + where + " ORDER BY LocationID");
             Assert.Equal("101 102 201", string.Join(" ", xy.Select(x => x[0])));
             var counts = Query(sql, "SELECT d.mapID, c.phase, c.consumerCount FROM tbl_consumer_count_per_sect_device_per_phase c"
-                + " JOIN tbl_system_model_elements d ON d.ID = c.DeviceID WHERE c.SubstationID = '" + Substation + "' ORDER BY d.mapID, c.phase");
+                + " JOIN tbl_system_model_elements d ON d.ID = c.DeviceID WHERE c.SubstationID = @s ORDER BY d.mapID, c.phase");
             Assert.Equal("1/A/2 10/A/2 10/B/1 2/B/1 3/A/2 3/B/1 7/A/2", string.Join(" ", counts.Select(c => string.Join("/", c))));
             foreach (var temp in new[] { "tbl_system_model_elements", "tbl_element_children_per_element", "tbl_X_Y_Data", "tbl_consumer_count_per_sect_device_per_phase" })
                 Assert.Equal(0, (int)Query(sql, "SELECT COUNT(*) FROM " + temp + "_temp_holder")[0][0]);
@@ -154,7 +155,7 @@ namespace SYBELIA.Tests
             }
             Assert.Equal(restarts + 1, RestartCount(restartLog));
             foreach (var sql in sources)
-                Assert.Equal("11/11", string.Join("/", Query(sql, "SELECT COUNT(*), COUNT(Shape) FROM tbl_system_model_elements WHERE SubstationID = '" + Substation + "'")[0]));
+                Assert.Equal("11/11", string.Join("/", Query(sql, "SELECT COUNT(*), COUNT(Shape) FROM tbl_system_model_elements WHERE SubstationID = @s")[0]));
         }
 
         [Fact]

@@ -1,6 +1,6 @@
 ' Stands in for the ArcMap application and document (ESRI.ArcGIS.Framework, ArcMapUI, esriSystem): the
 ' Application that the host hands to OnCreate, the MxDocument with its focus map, page layout and command bars,
-' and UID. See team/HOSTAPI.md for what the host relies on.
+' and UID.
 Imports ESRI.ArcGIS.ArcMapUI
 Imports ESRI.ArcGIS.Carto
 Imports ESRI.ArcGIS.EditorExt
@@ -164,14 +164,6 @@ Namespace ESRI.ArcGIS.ArcMapUI
                 Return _commandBars
             End Get
         End Property
-
-        Public Sub RaiseNewDocument()
-            RaiseEvent NewDocument()
-        End Sub
-
-        Public Sub RaiseOpenDocument()
-            RaiseEvent OpenDocument()
-        End Sub
     End Class
 
 End Namespace

@@ -299,12 +299,6 @@ Namespace ESRI.ArcGIS.StandIn
             End Get
         End Property
 
-        Public ReadOnly Property Logical As LogicalNetwork
-            Get
-                Return _logical
-            End Get
-        End Property
-
         Public ReadOnly Property ClassesByType(featureType As esriFeatureType) As IEnumFeatureClass Implements IGeometricNetwork.ClassesByType
             Get
                 Select Case featureType

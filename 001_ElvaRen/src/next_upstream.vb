@@ -193,7 +193,8 @@ Public Class next_upstream
             pLayer = pLayers.Next
         End While
 
-        ' If no layer matched, pJunctionSet is still Nothing, and this call fails into ErrHandler.
+        ' From the toolbar no layer_nm is set, so no layer matches: the run ends with its selection.
+        If pJunctionSet Is Nothing Then Exit Sub
         pJunctionSet.Search(Nothing, False, pSelCur)
         Dim pRow As IRow
         Dim pFeat As IFeature

@@ -60,21 +60,22 @@ Public Class UpstreamTests
         Assert.Contains("Junction flags: Consumers 1, Consumers 2, Consumers 3" & Environment.NewLine, MapFile.Describe(app))
     End Sub
 
-    <Fact>
-    Public Sub Next_upstream_selects_the_nearest_disabled_device_and_reads_its_field()
+    Private Shared Function FlagConsumer4() As ESRI.ArcGIS.Framework.Application
         Dim app = LoadMap()
         app.Map.FindLayer("Consumers").SetSelection({4}, False)
         Dim flag As New ElvaRen.place_junction_on_selected
         flag.OnCreate(app)
         flag.OnClick()
+        Return app
+    End Function
 
+    <Fact>
+    Public Sub Next_upstream_from_the_toolbar_selects_the_nearest_disabled_device_without_an_error()
+        Dim app = FlagConsumer4()
         Dim cmd As New ElvaRen.next_upstream
         cmd.OnCreate(app)
-        cmd.layer_nm = "TRANSFORMERS"   ' another case than the map's layer name
-        cmd.up_field = "FACILITYID"
-        cmd.OnClick()
 
-        Assert.Equal("T2", cmd.content_out)
+        Assert.Empty(Answering(DialogResult.OK, Sub() cmd.OnClick()))
         Assert.Equal({2}, app.Map.FindLayer("Transformers").SelectedOIDs)
         Assert.Empty(app.Map.FindLayer("Fuses").SelectedOIDs)
         Dim net As INetElements = CType(app.FindExtension(CommandBars.NetworkExtProgID), INetworkAnalysisExt).CurrentNetwork.Network
@@ -82,6 +83,18 @@ Public Class UpstreamTests
         Dim found = cmd.ResultJunctions
         found.Reset()
         Assert.Contains(t2, Enumerable.Range(0, found.Count).Select(Function(i) found.Next()))
+    End Sub
+
+    <Fact>
+    Public Sub Next_upstream_reads_the_field_of_the_named_layer_for_the_meter_check()
+        Dim app = FlagConsumer4()
+        Dim cmd As New ElvaRen.next_upstream
+        cmd.OnCreate(app)
+        cmd.layer_nm = "TRANSFORMERS"   ' another case than the map's layer name
+        cmd.up_field = "FACILITYID"
+        cmd.OnClick()
+
+        Assert.Equal("T2", cmd.content_out)
     End Sub
 
     <Fact>

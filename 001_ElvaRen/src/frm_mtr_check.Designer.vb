@@ -104,7 +104,7 @@ Partial Class frm_mtr_check
         Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.Location = New System.Drawing.Point(8, 512)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(232, 16)
+        Me.Label1.Size = New System.Drawing.Size(232, 17)
         Me.Label1.TabIndex = 1
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
@@ -164,7 +164,7 @@ Partial Class frm_mtr_check
         Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.Location = New System.Drawing.Point(16, 24)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(192, 16)
+        Me.Label2.Size = New System.Drawing.Size(192, 17)
         Me.Label2.TabIndex = 4
         Me.Label2.Text = "Trace Origination Layer"
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -182,7 +182,7 @@ Partial Class frm_mtr_check
         Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.Location = New System.Drawing.Point(248, 512)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(248, 16)
+        Me.Label5.Size = New System.Drawing.Size(248, 17)
         Me.Label5.TabIndex = 9
         Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
@@ -191,7 +191,7 @@ Partial Class frm_mtr_check
         Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.Location = New System.Drawing.Point(272, 72)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(200, 16)
+        Me.Label6.Size = New System.Drawing.Size(200, 17)
         Me.Label6.TabIndex = 13
         Me.Label6.Text = "Field of Interest"
         Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -208,7 +208,7 @@ Partial Class frm_mtr_check
         Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.Location = New System.Drawing.Point(272, 24)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(200, 16)
+        Me.Label7.Size = New System.Drawing.Size(200, 17)
         Me.Label7.TabIndex = 11
         Me.Label7.Text = "Upstream Device Layer"
         Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -225,7 +225,7 @@ Partial Class frm_mtr_check
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.Location = New System.Drawing.Point(16, 72)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(200, 16)
+        Me.Label3.Size = New System.Drawing.Size(200, 17)
         Me.Label3.TabIndex = 14
         Me.Label3.Text = "Field of Interest"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -236,7 +236,7 @@ Partial Class frm_mtr_check
         Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.Location = New System.Drawing.Point(8, 48)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(224, 16)
+        Me.Label8.Size = New System.Drawing.Size(224, 17)
         Me.Label8.TabIndex = 15
         Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
@@ -246,7 +246,7 @@ Partial Class frm_mtr_check
         Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.Location = New System.Drawing.Point(256, 48)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(224, 16)
+        Me.Label9.Size = New System.Drawing.Size(224, 17)
         Me.Label9.TabIndex = 16
         Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
@@ -300,7 +300,7 @@ Partial Class frm_mtr_check
         Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.Location = New System.Drawing.Point(8, 24)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(200, 16)
+        Me.Label10.Size = New System.Drawing.Size(200, 17)
         Me.Label10.TabIndex = 18
         Me.Label10.Text = "Process Start Time"
         Me.Label10.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -310,7 +310,7 @@ Partial Class frm_mtr_check
         Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.Location = New System.Drawing.Point(256, 24)
         Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(200, 16)
+        Me.Label11.Size = New System.Drawing.Size(200, 17)
         Me.Label11.TabIndex = 19
         Me.Label11.Text = "Process End  Time"
         Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleLeft

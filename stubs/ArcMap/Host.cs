@@ -1,7 +1,8 @@
 // Stand-in for the ArcMap host program. It does ArcMap's part and no more: loads a map file (the ArcObjects
 // stand-in's XML format) and the plug-in assemblies named on the command line, creates each public command
 // (BaseCommand) and dockable window (IDockableWindowDef) in them, calls OnCreate(application), and shows a
-// button per command, a menu of the dockable windows, a plain view of the map state and "Save map".
+// button per command, a menu of the dockable windows (each at its form's own size), a plain view of the map state
+// and "Save map". An exception that escapes a plug-in's handler is shown in a message box.
 // Usage: ArcMapHost.exe <map.xml> <plugin.dll> [<plugin.dll> ...]
 using System;
 using System.Collections.Generic;
@@ -66,14 +67,21 @@ namespace ArcMapHost
             def.OnCreate(app);
             string caption = !string.IsNullOrEmpty(def.Caption) ? def.Caption : !string.IsNullOrEmpty(def.Name) ? def.Name : type.Name;
             Form shown = null;
+            var fitted = System.Drawing.Size.Empty;
             windows.DropDownItems.Add(caption, null, (s, e) =>
             {
                 if (shown == null || shown.IsDisposed)
                 {
                     var child = Control.FromHandle(new IntPtr(def.ChildHWND)) ?? def as Control;
                     shown = new Form { Text = caption, Width = 640, Height = 480 };
-                    if (child is Form f) { f.TopLevel = false; f.FormBorderStyle = FormBorderStyle.None; f.Visible = true; }
-                    child.Dock = DockStyle.Fill;
+                    if (child is Form f)
+                    {
+                        f.TopLevel = false; f.FormBorderStyle = FormBorderStyle.None; f.Visible = true;
+                        // The window takes the form's own size, as the form has scaled itself to the font on Load.
+                        if (fitted.IsEmpty) f.Load += (fs, fe) => { fitted = f.Size; shown.ClientSize = fitted; f.Dock = DockStyle.Fill; };
+                        else { shown.ClientSize = fitted; f.Dock = DockStyle.Fill; }
+                    }
+                    else child.Dock = DockStyle.Fill;
                     shown.Controls.Add(child);
                     shown.FormClosing += (fs, fe) => { shown.Controls.Remove(child); };
                 }
@@ -113,6 +121,8 @@ namespace ArcMapHost
                 }
                 return null;
             };
+            // As ArcMap does, an exception that escapes a plug-in's handler is reported and the host goes on running.
+            System.Windows.Forms.Application.ThreadException += (s, e) => MessageBox.Show(e.Exception.Message, "ArcMap");
             System.Windows.Forms.Application.Run(new HostForm(app, args[0], plugins));
             return 0;
         }

@@ -337,6 +337,12 @@ namespace SYBELIA
                     }
                 }
 
+                if (lLayer == null)
+                {
+                    LayerNotFound();
+                    return false;
+                }
+
                 pFeatureClass = lLayer.FeatureClass;
                 sText = "The following map fields contain non-numeric data types" + Constants.vbCr + "(must be resolved before continuing):" + Constants.vbCr;
                 for (lLayerCount = 6; lLayerCount <= 11; lLayerCount++) // Check fields kWh, kW, kVA, Consumer#, kVAR, and HP.
@@ -369,6 +375,7 @@ namespace SYBELIA
             catch (Exception ex)
             {
                 MessageBox.Show("Error: CheckMapDataTypes" + ex.Message);
+                bErr = true;
             }
 
             functionReturn = bErr ? false : true;

@@ -91,7 +91,7 @@ namespace SYBELIA.Tests
         }
 
         [Fact]
-        public void Export_with_a_text_kWh_field_gives_the_message_and_writes_no_file()
+        public void Export_with_a_text_kWh_field_or_without_its_layer_in_the_map_gives_the_message_and_writes_no_file()
         {
             string sld = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() + ".sld");
             using (Frm_CreateSLD frm = OpenAndFill("KWHTEXT"))
@@ -99,6 +99,14 @@ namespace SYBELIA.Tests
                 string shown = Assert.Single(Ui.Answering(() => frm.Btn_ExportSLD.PerformClick(), file: sld));
                 Assert.StartsWith("The following map fields contain non-numeric data types", shown);
                 Assert.EndsWith("KWHTEXT\r", shown);
+            }
+            Assert.False(File.Exists(sld));
+
+            // Another map, without the chosen layer, is opened before the export.
+            using (Frm_CreateSLD frm = OpenAndFill("KWH"))
+            {
+                Ui.OpenMap("<map name='Other'/>");
+                Assert.Equal(new[] { "Cannot find layer." }, Ui.Answering(() => frm.Btn_ExportSLD.PerformClick(), file: sld));
             }
             Assert.False(File.Exists(sld));
         }

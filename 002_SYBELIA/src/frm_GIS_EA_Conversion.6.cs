@@ -578,8 +578,8 @@ namespace SYBELIA
             try
             {
                 // Both empty input and input without ";" return a one-element array holding "".
-                // Callers index [0] without checks, and a null return from the catch would fail
-                // there.
+                // Callers index [0] without checks, so the catch returns the same one-element
+                // array.
                 if (origString == "")
                 {
                     var ret = new string[1];
@@ -626,7 +626,7 @@ namespace SYBELIA
                 MessageBox.Show("Function ParseTypes " + ex.Message);
             }
 
-            return null;
+            return new[] { "" };
         }
 
         private void FillCoordTblPoints(IPoint point, string sectionId, string conPhase)

@@ -38,6 +38,10 @@ namespace SYBELIA.Tests
     <feature oid='1' x='-90.08' y='30.00' ID='C1' PHASE='A'/>
     <feature oid='2' x='-90.09' y='29.90' ID='C2' PHASE='B'/>
   </layer>
+  <layer name='Switches' shape='point' network='junction'>
+    <field name='ID' type='string'/><field name='STATUS' type='string'/>
+    <feature oid='1' x='-90.07' y='29.90' ID='W1' STATUS='OPEN'/>
+  </layer>
 </map>";
 
         // The setup a user gives this map: layer names, and fields (true) or values (false).
@@ -47,6 +51,7 @@ namespace SYBELIA.Tests
             ["PC1 Layer Name"] = ("Lines", false), ["PC1 Section ID"] = ("ID", true), ["PC1 Section Type"] = ("0", false), ["PC1 Phase Config"] = ("PHASE", true),
             ["F Layer Name"] = ("Fuses", false), ["F Section ID"] = ("ID", true), ["F Phase Config"] = ("PHASE", true),
             ["Con Layer Name"] = ("Consumers", false), ["Con Section ID"] = ("ID", true), ["Con Phase Config"] = ("PHASE", true),
+            ["Sw Layer Name"] = ("Switches", false), ["Sw Section ID"] = ("ID", true), ["Sw Status"] = ("STATUS;OPEN;CLOSED", true),
         };
 
         // The wizard on the compile page with the setup applied, 4 decimal places, nothing ticked.
@@ -119,6 +124,14 @@ namespace SYBELIA.Tests
                 var saved = new DataSetSTDfile();
                 saved.tbl_STD.ReadXml(xml);
                 Assert.Equal(8, saved.tbl_STD.Count);
+
+                // The switch status names its open and closed values and leaves out the third list.
+                w.WizardControl1.CurrentStepIndex = 3;
+                Tick(w.TreeViewSubs, "S2");
+                Tick(w.TreeViewSelectEquip, "Substations", "Primary Conductors (1)", "Switches/Open Points");
+                Assert.Single(Ui.Answering(() => w.WriteSTDButton.PerformClick()));
+                rows = Rows(w);
+                Assert.Equal(("O", "O"), ((string)rows["SwW1-A"]["X9"], (string)rows["SwW1-B"]["X9"]));
             }
         }
         // The user drags a map equipment node onto a model equipment node.

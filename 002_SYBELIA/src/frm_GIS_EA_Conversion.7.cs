@@ -282,6 +282,8 @@ namespace SYBELIA {
                                                 break;
                                             UDev = UDev + 1;
                                         }
+                                        if (qUnresDeviceCount > 0)
+                                            break;
                                     }
                                 }
                             }

@@ -661,9 +661,9 @@ namespace SYBELIA
         {
             if (this.SF1.ShowDialog() == System.Windows.Forms.DialogResult.OK)
             {
-                // Opened in append mode, so exporting to an existing file adds a second header and
-                // set of rows after the old content.
-                StreamWriter Writer = new StreamWriter(this.SF1.FileName, true);
+                // Opened without append, so exporting to an existing file replaces the old
+                // content.
+                StreamWriter Writer = new StreamWriter(this.SF1.FileName, false);
                 Writer.WriteLine("\"ElementID\",\"ElementTypeID\",\"ElementPhase\",\"ParentElementID\",\"XCoord\",\"YCoord\",\"SubstationID\"");
                 this.Cursor = Cursors.WaitCursor;
 

@@ -226,7 +226,7 @@ namespace SYBELIA
 		private List<string> GetSectionalizerList()
 		{
 			List<string> s = new List<string>();
-			SqlDataReader Reader;
+			SqlDataReader Reader = null;
 			try {
 				var _with3 = SqlCon1;
 				// A connection string can only be changed while the connection is closed. Here the
@@ -247,6 +247,11 @@ namespace SYBELIA
 				// Any failure shows a message and returns whatever had been collected up to that
 				// point, possibly nothing. The caller still starts the jobs with that list.
 				MessageBox.Show(ex.Message);
+			} finally {
+				if (Reader != null) {
+					Reader.Close();
+				}
+				SqlCon1.Close();
 			}
 
 			return s;

@@ -64,10 +64,10 @@ namespace SYBELIA
 			{
 				Interaction.MsgBox("No Equipment was Checked!  Check 'Substations' and other Conductor/Equipment and try again.", MsgBoxStyle.OkOnly, "No Equipment Checked");
 			}
-			// Both checks above only warn and carry on. With an empty result this indexing throws,
+			// Both checks above only warn and carry on. This check is skipped for an empty result,
 			// and it assumes 'Substations' is the first child node, so it is found only when it is
 			// checked and listed first.
-			if (Operators.CompareString(result[0], "Substations", false) != 0)
+			if (result.Length > 0 && Operators.CompareString(result[0], "Substations", false) != 0)
 			{
 				Interaction.MsgBox("'Substations' was not Checked!  Check 'Substations' and try again.", MsgBoxStyle.OkOnly, "Substations not Checked");
 			}

@@ -87,6 +87,8 @@ namespace SYBELIA.Tests
             using (var w = OpenCompilePage())
             {
                 Tick(w.TreeViewSubs, "S1");
+                Assert.Equal(new[] { "No Equipment was Checked!  Check 'Substations' and other Conductor/Equipment and try again." },
+                    Ui.Answering(() => w.WriteSTDButton.PerformClick()));
                 Tick(w.TreeViewSelectEquip, "Substations", "Primary Conductors (1)", "Fuses", "Consumers");
                 w.Chk_ConToPC.Checked = true;
                 Assert.Empty(Ui.Answering(() => w.WriteSTDButton.PerformClick()));

@@ -530,6 +530,7 @@ namespace SYBELIA
 
         private void SplitLines()
         {
+            IEditor l_OpEditor = null;
             try
             {
                 string[] l_ErrorSubstation = new string[0];
@@ -585,6 +586,7 @@ namespace SYBELIA
                 // the name "Split".
                 l_Editor.StopOperation("Stop");
                 l_Editor.StartOperation();
+                l_OpEditor = l_Editor;
                 for (int l_SubOIDCnt = 0; (l_SubOIDCnt <= (l_SubLayerFieldValuesOID.Length - 1)); l_SubOIDCnt++)
                 {
                     mdl_GIS_EA_Globals.SelectOneFeatByOID(l_SubLayerFieldValuesOID[l_SubOIDCnt], l_SubLayerNumber);
@@ -710,6 +712,7 @@ namespace SYBELIA
                 LabelVisible(5, 6, false);
                 PBPointSplitLines.Visible = false;
                 l_Editor.StopOperation("Split");
+                l_OpEditor = null;
                 Array.Resize(ref l_ErrorSubstation, l_ErrorCnt);
                 Array.Resize(ref l_ErrorPointLayer, l_ErrorCnt);
                 Array.Resize(ref l_ErrorLineLayer, l_ErrorCnt);
@@ -750,6 +753,10 @@ namespace SYBELIA
             }
             catch (Exception ex)
             {
+                if ((l_OpEditor != null))
+                {
+                    l_OpEditor.AbortOperation();
+                }
                 MessageBox.Show("Error: Split Lines" + '\r' + ex.ToString() + '\r' + mLineOID + '\r' + mPointOID);
             }
             finally

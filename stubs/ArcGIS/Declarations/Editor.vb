@@ -7,6 +7,7 @@ Namespace ESRI.ArcGIS.Editor
         ReadOnly Property EditState As esriEditState
         Sub StartOperation()
         Sub StopOperation(menuText As String)
+        Sub AbortOperation()
     End Interface
 
     Public Enum esriEditState

@@ -1,5 +1,7 @@
 ' Stands in for the ArcObjects editor (ESRI.ArcGIS.Editor): edit state and edit operations. StartOperation
-' opens an operation; StopOperation keeps the edits and records the operation (with none open it does nothing).
+' remembers the features of every feature class of the map; AbortOperation puts them back; StopOperation keeps
+' the edits (with no operation open it does nothing).
+Imports ESRI.ArcGIS.Carto
 Imports ESRI.ArcGIS.Editor
 Imports ESRI.ArcGIS.Framework
 
@@ -8,7 +10,10 @@ Namespace ESRI.ArcGIS.StandIn
     Public Class Editor
         Implements IEditor, IExtension
 
-        Public Sub New(editing As Boolean)
+        Private ReadOnly _map As MapClass
+
+        Public Sub New(map As MapClass, editing As Boolean)
+            _map = map
             State = If(editing, esriEditState.esriStateEditing, esriEditState.esriStateNotEditing)
         End Sub
 
@@ -26,13 +31,27 @@ Namespace ESRI.ArcGIS.StandIn
         Public Sub StartOperation() Implements IEditor.StartOperation
             If State <> esriEditState.esriStateEditing Then Throw New COMException("Not editing", -2147467259)
             If _OperationOpen Then Throw New COMException("An edit operation is already open", -2147467259)
+            For Each l In _map.FeatureLayers
+                l.Class.TakeSnapshot()
+            Next
             _OperationOpen = True
         End Sub
 
         Public Sub StopOperation(menuText As String) Implements IEditor.StopOperation
             If Not _OperationOpen Then Return
+            For Each l In _map.FeatureLayers
+                l.Class.DropSnapshot()
+            Next
             _OperationOpen = False
             Operations.Add(menuText)
+        End Sub
+
+        Public Sub AbortOperation() Implements IEditor.AbortOperation
+            If Not _OperationOpen Then Return
+            _OperationOpen = False
+            For Each l In _map.FeatureLayers
+                l.Class.RestoreSnapshot()
+            Next
         End Sub
     End Class
 

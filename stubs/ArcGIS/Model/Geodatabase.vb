@@ -140,6 +140,8 @@ Namespace ESRI.ArcGIS.StandIn
         Public Const ShapeField As String = "SHAPE"
 
         Private ReadOnly _features As New SortedDictionary(Of Integer, Feature)
+        Private _snapshot As List(Of Feature)
+        Private _snapshotEdited As List(Of Integer)
 
         Public Sub New(name As String, id As Integer, shapeType As esriGeometryType, featureType As esriFeatureType)
             Me.Name = name
@@ -276,6 +278,36 @@ Namespace ESRI.ArcGIS.StandIn
             RaiseEvent Edited(Me, f)
         End Sub
 
+        ''' <summary>Remembers every feature (values and shapes) so an aborted operation can restore them.</summary>
+        Public Sub TakeSnapshot()
+            _snapshot = _features.Values.Select(Function(f) f.Copy()).ToList()
+            _snapshotEdited = EditedOIDs.ToList()
+        End Sub
+
+        Public Sub DropSnapshot()
+            _snapshot = Nothing
+        End Sub
+
+        ''' <summary>Puts back the features as TakeSnapshot saw them.</summary>
+        Public Sub RestoreSnapshot()
+            If _snapshot Is Nothing Then Return
+            Dim keep = _snapshot
+            _snapshot = Nothing
+            For Each oid In _features.Keys.ToList()
+                If Not keep.Any(Function(f) f.OID = oid) Then _features.Remove(oid)
+            Next
+            For Each saved In keep
+                Dim f = GetFeature(saved.OID)
+                If f Is Nothing Then
+                    f = CreateFeature(saved.OID)
+                End If
+                f.CopyFrom(saved)
+            Next
+            EditedOIDs.Clear()
+            EditedOIDs.UnionWith(_snapshotEdited)
+            RaiseEvent Edited(Me, Nothing)
+        End Sub
+
         Public Overrides Function ToString() As String
             Return Name
         End Function
@@ -358,6 +390,20 @@ Namespace ESRI.ArcGIS.StandIn
             other.Shape = after
             Owner.OnStored(Me)
             Owner.OnStored(other)
+        End Sub
+
+        Friend Function Copy() As Feature
+            Dim c As New Feature(Owner, OID)
+            c.CopyFrom(Me)
+            Return c
+        End Function
+
+        Friend Sub CopyFrom(other As Feature)
+            _values.Clear()
+            For Each kv In other._values
+                _values(kv.Key) = kv.Value
+            Next
+            Shape = GeometryUtil.Copy(other.Shape)
         End Sub
 
         Public Overrides Function ToString() As String

@@ -68,7 +68,7 @@ Namespace ESRI.ArcGIS.StandIn
 
             Dim doc As New MxDocumentClass(map)
             Dim app As New Framework.Application(doc)
-            Dim editor As New Editor(IsTrue(Attr(root, "editing")))
+            Dim editor As New Editor(map, IsTrue(Attr(root, "editing")))
             Dim ext As New UtilityNetworkAnalysisExt(app)
             app.Extensions("esriEditor.Editor") = editor
             app.Extensions(CommandBars.NetworkExtProgID) = ext

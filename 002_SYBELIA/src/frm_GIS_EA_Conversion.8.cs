@@ -143,14 +143,14 @@ namespace SYBELIA
 
         public string CurrentSQLinstance
         {
-            get { return fa; }
-            set { fa = value; }
+            get { return mCurrentSQLinstance; }
+            set { mCurrentSQLinstance = value; }
         }
 
         public string CurrentDatabaseName
         {
-            get { return fb; }
-            set { fb = value; }
+            get { return mCurrentDatabaseName; }
+            set { mCurrentDatabaseName = value; }
         }
         #endregion
 

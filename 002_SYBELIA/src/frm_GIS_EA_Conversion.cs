@@ -717,6 +717,7 @@ namespace SYBELIA
         /// </summary>
         string mUpdateMessage;
         string mUpdateDetail;
-        string fa, fb; // CurrentSQLinstance, CurrentDatabaseName
+        string mCurrentSQLinstance;
+        string mCurrentDatabaseName;
     }
 }

@@ -174,22 +174,22 @@ namespace SYBELIA
                 var revsSectionDesignation = ParseTypes(revsFields[0], 2);
                 var revsSectionTypesOpen = ParseTypes(revsFields[0], 3);
                 {
-                    ref var withBlock = ref revsSectionTypes;
-                    if (withBlock[0] == "")
+                    ref var sectionTypes = ref revsSectionTypes;
+                    if (sectionTypes[0] == "")
                     {
-                        withBlock[0] = "O";
+                        sectionTypes[0] = "O";
                     }
 
-                    ref var withBlock1 = ref revsSectionDesignation;
-                    if (withBlock1[0] == "")
+                    ref var sectionDesignation = ref revsSectionDesignation;
+                    if (sectionDesignation[0] == "")
                     {
-                        withBlock1[0] = "C";
+                        sectionDesignation[0] = "C";
                     }
 
-                    ref var withBlock2 = ref revsSectionTypesOpen;
-                    if (withBlock2[0] == "")
+                    ref var sectionTypesOpen = ref revsSectionTypesOpen;
+                    if (sectionTypesOpen[0] == "")
                     {
-                        withBlock2[0] = "L";
+                        sectionTypesOpen[0] = "L";
                     }
                 }
                 while (currentFeature != null)
@@ -544,8 +544,8 @@ namespace SYBELIA
                 var modelSplit = ";";
                 int i1;
                 {
-                    var withBlock = origString;
-                    i1 = Strings.InStr(withBlock, modelSplit);
+                    var searchText = origString;
+                    i1 = Strings.InStr(searchText, modelSplit);
                 }
 
                 if ((i1 != 0))
@@ -591,8 +591,8 @@ namespace SYBELIA
                 var modelSplit2 = ",";
                 int i1;
                 {
-                    var withBlock = origString;
-                    i1 = Strings.InStr(withBlock, modelSplit);
+                    var searchText = origString;
+                    i1 = Strings.InStr(searchText, modelSplit);
                 }
 
                 if ((i1 != 0))
@@ -726,22 +726,22 @@ namespace SYBELIA
                 {
                     tempRow = DataViewMapEquip.AddNew();
                     {
-                        ref var withBlock = ref tempRow;
-                        withBlock["MapSectionType"] = sectionType;
+                        ref var equipRow = ref tempRow;
+                        equipRow["MapSectionType"] = sectionType;
 
                         // 999 means "no device group", and the column is left null for such rows.
                         if (deviceGroup != 999)
                         {
                             // This is a device, so we want the device group too.
-                            withBlock["MapDeviceGroup"] = deviceGroup;
+                            equipRow["MapDeviceGroup"] = deviceGroup;
                         }
 
-                        withBlock["MapEquipType"] = equipType;
-                        withBlock["MapEquipDescription"] = equipDesc;
+                        equipRow["MapEquipType"] = equipType;
+                        equipRow["MapEquipDescription"] = equipDesc;
                         // Blank names are stored as "Empty Fields", so all blank names share one
                         // row for each type or group.
-                        withBlock["MapEquipName"] = modelName;
-                        withBlock.EndEdit();
+                        equipRow["MapEquipName"] = modelName;
+                        equipRow.EndEdit();
                     }
                 }
 
@@ -786,13 +786,13 @@ namespace SYBELIA
         {
             var tempRow = DataViewEmptyEquipFields.AddNew();
             {
-                ref var withBlock = ref tempRow;
-                withBlock["SectionType"] = sectionType;
-                withBlock["EquipType"] = equipType;
-                withBlock["DeviceGroup"] = deviceGroup;
-                withBlock["SectionName"] = sectionName;
-                withBlock["ColumnName"] = columnName;
-                withBlock.EndEdit();
+                ref var emptyFieldRow = ref tempRow;
+                emptyFieldRow["SectionType"] = sectionType;
+                emptyFieldRow["EquipType"] = equipType;
+                emptyFieldRow["DeviceGroup"] = deviceGroup;
+                emptyFieldRow["SectionName"] = sectionName;
+                emptyFieldRow["ColumnName"] = columnName;
+                emptyFieldRow.EndEdit();
             }
 
             if (equipType == 10)

@@ -36,8 +36,8 @@ namespace SYBELIA
 				string CircuitNumString;
 				System.Data.DataRowView drow;
 				string Numstring, PhaseString, PhaseNumber;
-				ESRI.ArcGIS.Geometry.IGeometry Geom177;
-				ESRI.ArcGIS.Geometry.IGeometry Geom178;
+				ESRI.ArcGIS.Geometry.IGeometry latShape;
+				ESRI.ArcGIS.Geometry.IGeometry longShape;
 
 
 				if (mSinglePhasePhaseCodes[0] == "") {
@@ -115,10 +115,10 @@ namespace SYBELIA
 						}
 
 						drow["A4"] = "";
-						Geom177 = rFeature.ShapeCopy;
-						drow["Lat"] = GetLatLong(Geom177, "Lat", rFeature);
-						Geom178 = rFeature.ShapeCopy;
-						drow["Long"] = GetLatLong(Geom178, "Long", rFeature);
+						latShape = rFeature.ShapeCopy;
+						drow["Lat"] = GetLatLong(latShape, "Lat", rFeature);
+						longShape = rFeature.ShapeCopy;
+						drow["Long"] = GetLatLong(longShape, "Long", rFeature);
 						drow["A6"] = decimal.Round((decimal)cur.ToPoint.X, mXYTolerance, MidpointRounding.AwayFromZero);
 						drow["A7"] = decimal.Round((decimal)cur.ToPoint.Y, mXYTolerance, MidpointRounding.AwayFromZero);
 						drow["A8"] = "";
@@ -158,8 +158,8 @@ namespace SYBELIA
 				string CircuitNumString;
 				System.Data.DataRowView drow;
 				string Numstring, PhaseString, PhaseNumber;
-				ESRI.ArcGIS.Geometry.IGeometry Geom185;
-				ESRI.ArcGIS.Geometry.IGeometry Geom186;
+				ESRI.ArcGIS.Geometry.IGeometry latShape;
+				ESRI.ArcGIS.Geometry.IGeometry longShape;
 
 
 				if (mSinglePhasePhaseCodes[0] == "") {
@@ -237,10 +237,10 @@ namespace SYBELIA
 						}
 
 						drow["A4"] = "";
-						Geom185 = rFeature.ShapeCopy;
-						drow["Lat"] = GetLatLong(Geom185, "Lat", rFeature);
-						Geom186 = rFeature.ShapeCopy;
-						drow["Long"] = GetLatLong(Geom186, "Long", rFeature);
+						latShape = rFeature.ShapeCopy;
+						drow["Lat"] = GetLatLong(latShape, "Lat", rFeature);
+						longShape = rFeature.ShapeCopy;
+						drow["Long"] = GetLatLong(longShape, "Long", rFeature);
 						drow["A6"] = decimal.Round((decimal)cur.ToPoint.X, mXYTolerance, MidpointRounding.AwayFromZero);
 						drow["A7"] = decimal.Round((decimal)cur.ToPoint.Y, mXYTolerance, MidpointRounding.AwayFromZero);
 						drow["A8"] = "";
@@ -273,8 +273,8 @@ namespace SYBELIA
 				i += 1;
 				string CircuitNumString;
 				string Leader = "Ldr";
-				ESRI.ArcGIS.Geometry.IGeometry Geom191;
-				ESRI.ArcGIS.Geometry.IGeometry Geom192;
+				ESRI.ArcGIS.Geometry.IGeometry latShape;
+				ESRI.ArcGIS.Geometry.IGeometry longShape;
 				System.Data.DataRowView drow;
 				string PhaseString, PhaseNumber;
 
@@ -323,10 +323,10 @@ namespace SYBELIA
 							drow["A3"] = PhaseNumber;
 						}
 						drow["A4"] = "";
-						Geom191 = rFeature.ShapeCopy;
-						drow["Lat"] = GetLatLong(Geom191, "Lat", rFeature);
-						Geom192 = rFeature.ShapeCopy;
-						drow["Long"] = GetLatLong(Geom192, "Long", rFeature);
+						latShape = rFeature.ShapeCopy;
+						drow["Lat"] = GetLatLong(latShape, "Lat", rFeature);
+						longShape = rFeature.ShapeCopy;
+						drow["Long"] = GetLatLong(longShape, "Long", rFeature);
 						drow["A6"] = decimal.Round((decimal)cur.ToPoint.X, mXYTolerance, MidpointRounding.AwayFromZero);
 						drow["A7"] = decimal.Round((decimal)cur.ToPoint.Y, mXYTolerance, MidpointRounding.AwayFromZero);
 						drow["A8"] = "";
@@ -395,8 +395,8 @@ namespace SYBELIA
 				bool LowerPhaseBool = true;
 				bool NandPhaseBool = true;
 				System.Data.DataRowView drow;
-				ESRI.ArcGIS.Geometry.IGeometry Geom693;
-				ESRI.ArcGIS.Geometry.IGeometry Geom694;
+				ESRI.ArcGIS.Geometry.IGeometry latShape;
+				ESRI.ArcGIS.Geometry.IGeometry longShape;
 				string PhaseString, PhaseNumber;
 
 				while (!(rFeature == null)) {
@@ -421,10 +421,10 @@ namespace SYBELIA
 						drow["A1"] = CircuitNumString;
 						drow["A2"] = ratingTmp;
 						drow["A4"] = "";
-						Geom693 = rFeature.ShapeCopy;
-						drow["Lat"] = GetLatLong(Geom693, "Lat", rFeature);
-						Geom694 = rFeature.ShapeCopy;
-						drow["Long"] = GetLatLong(Geom694, "Long", rFeature);
+						latShape = rFeature.ShapeCopy;
+						drow["Lat"] = GetLatLong(latShape, "Lat", rFeature);
+						longShape = rFeature.ShapeCopy;
+						drow["Long"] = GetLatLong(longShape, "Long", rFeature);
 						drow["A6"] = decimal.Round((decimal)Point.X, mXYTolerance, MidpointRounding.AwayFromZero);
 						drow["A7"] = decimal.Round((decimal)Point.Y, mXYTolerance, MidpointRounding.AwayFromZero);
 						drow["A8"] = "";
@@ -508,8 +508,8 @@ namespace SYBELIA
 				bool LowerPhaseBool = true;
 				bool NandPhaseBool = true;
 				System.Data.DataRowView drow;
-				ESRI.ArcGIS.Geometry.IGeometry Geom713;
-				ESRI.ArcGIS.Geometry.IGeometry Geom714;
+				ESRI.ArcGIS.Geometry.IGeometry latShape;
+				ESRI.ArcGIS.Geometry.IGeometry longShape;
 				string PhaseString, PhaseNumber;
 
 				while (!(rFeature == null)) {
@@ -534,10 +534,10 @@ namespace SYBELIA
 						drow["A1"] = CircuitNumString;
 						drow["A2"] = ratingTmp;
 						drow["A4"] = "";
-						Geom713 = rFeature.ShapeCopy;
-						drow["Lat"] = GetLatLong(Geom713, "Lat", rFeature);
-						Geom714 = rFeature.ShapeCopy;
-						drow["Long"] = GetLatLong(Geom714, "Long", rFeature);
+						latShape = rFeature.ShapeCopy;
+						drow["Lat"] = GetLatLong(latShape, "Lat", rFeature);
+						longShape = rFeature.ShapeCopy;
+						drow["Long"] = GetLatLong(longShape, "Long", rFeature);
 						drow["A6"] = decimal.Round((decimal)Point.X, mXYTolerance, MidpointRounding.AwayFromZero);
 						drow["A7"] = decimal.Round((decimal)Point.Y, mXYTolerance, MidpointRounding.AwayFromZero);
 						drow["A8"] = "";

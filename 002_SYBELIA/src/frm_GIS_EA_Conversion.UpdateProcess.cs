@@ -50,67 +50,67 @@ namespace SYBELIA
 			// RunUpdateProcess starts a job only for types in this list. The order of additions
 			// here does not set the launch order.
 			StatusList.Clear();
-			var _with1 = new DataView(ds_Process_Elements1.tbl_element_data);
+			var elementView = new DataView(ds_Process_Elements1.tbl_element_data);
 			// In a RowFilter LIKE, a trailing * makes this a prefix match on ElementID. The same
 			// view is reused and only the filter changes between checks.
-			_with1.RowFilter = "ElementID LIKE 'Sub*'";
-			if (_with1.Count > 0) {
+			elementView.RowFilter = "ElementID LIKE 'Sub*'";
+			if (elementView.Count > 0) {
 				StatusList.Add(ProcessType.Substation);
 			}
-			_with1.RowFilter = "ElementID LIKE 'Rcl*'";
-			if (_with1.Count > 0) {
+			elementView.RowFilter = "ElementID LIKE 'Rcl*'";
+			if (elementView.Count > 0) {
 				StatusList.Add(ProcessType.Recloser);
 			}
-			_with1.RowFilter = "ElementID LIKE 'PC1*'";
-			if (_with1.Count > 0) {
+			elementView.RowFilter = "ElementID LIKE 'PC1*'";
+			if (elementView.Count > 0) {
 				StatusList.Add(ProcessType.PrimaryLine1);
 			}
-			_with1.RowFilter = "ElementID LIKE 'PC2*'";
-			if (_with1.Count > 0) {
+			elementView.RowFilter = "ElementID LIKE 'PC2*'";
+			if (elementView.Count > 0) {
 				StatusList.Add(ProcessType.PrimaryLine2);
 			}
-			_with1.RowFilter = "ElementID LIKE 'SC1*'";
-			if (_with1.Count > 0) {
+			elementView.RowFilter = "ElementID LIKE 'SC1*'";
+			if (elementView.Count > 0) {
 				StatusList.Add(ProcessType.SecondaryLine1);
 			}
-			_with1.RowFilter = "ElementID LIKE 'SC2*'";
-			if (_with1.Count > 0) {
+			elementView.RowFilter = "ElementID LIKE 'SC2*'";
+			if (elementView.Count > 0) {
 				StatusList.Add(ProcessType.SecondaryLine2);
 			}
-			_with1.RowFilter = "ElementID LIKE 'Ldr*'";
-			if (_with1.Count > 0) {
+			elementView.RowFilter = "ElementID LIKE 'Ldr*'";
+			if (elementView.Count > 0) {
 				StatusList.Add(ProcessType.Leader);
 			}
-			_with1.RowFilter = "ElementID LIKE 'F*'";
-			if (_with1.Count > 0) {
+			elementView.RowFilter = "ElementID LIKE 'F*'";
+			if (elementView.Count > 0) {
 				StatusList.Add(ProcessType.Fuse);
 			}
-			_with1.RowFilter = "ElementID LIKE 'SEC*'";
-			if (_with1.Count > 0) {
+			elementView.RowFilter = "ElementID LIKE 'SEC*'";
+			if (elementView.Count > 0) {
 				StatusList.Add(ProcessType.Sectionalizer);
 			}
-			_with1.RowFilter = "ElementID LIKE 'OCD*'";
-			if (_with1.Count > 0) {
+			elementView.RowFilter = "ElementID LIKE 'OCD*'";
+			if (elementView.Count > 0) {
 				StatusList.Add(ProcessType.OverCurrentDevice);
 			}
-			_with1.RowFilter = "ElementID LIKE 'Reg*'";
-			if (_with1.Count > 0) {
+			elementView.RowFilter = "ElementID LIKE 'Reg*'";
+			if (elementView.Count > 0) {
 				StatusList.Add(ProcessType.Regulator);
 			}
-			_with1.RowFilter = "ElementID LIKE 'Cap*'";
-			if (_with1.Count > 0) {
+			elementView.RowFilter = "ElementID LIKE 'Cap*'";
+			if (elementView.Count > 0) {
 				StatusList.Add(ProcessType.Capacitor);
 			}
-			_with1.RowFilter = "ElementID LIKE 'Xfmr*'";
-			if (_with1.Count > 0) {
+			elementView.RowFilter = "ElementID LIKE 'Xfmr*'";
+			if (elementView.Count > 0) {
 				StatusList.Add(ProcessType.Transformer);
 			}
-			_with1.RowFilter = "ElementID LIKE 'Sw*'";
-			if (_with1.Count > 0) {
+			elementView.RowFilter = "ElementID LIKE 'Sw*'";
+			if (elementView.Count > 0) {
 				StatusList.Add(ProcessType.Switch);
 			}
-			_with1.RowFilter = "ElementID LIKE 'Con*'";
-			if (_with1.Count > 0) {
+			elementView.RowFilter = "ElementID LIKE 'Con*'";
+			if (elementView.Count > 0) {
 				StatusList.Add(ProcessType.Consumer);
 			}
 		}
@@ -137,9 +137,9 @@ namespace SYBELIA
 					// because every connection string below is built from them.
 					RunUpdateProcess();
 				} else {
-					var _with2 = new ListViewItem("Sql Instance and Database Name must be Specified, Cannot Update This System");
-					_with2.BackColor = Color.Pink;
-					listView1.Items.Add(_with2);
+					var messageItem = new ListViewItem("Sql Instance and Database Name must be Specified, Cannot Update This System");
+					messageItem.BackColor = Color.Pink;
+					listView1.Items.Add(messageItem);
 					listView1.Items.Add("");
 					listView1.Items[(listView1.Items.Count - 1)].EnsureVisible();
 					StatusLabel.Text = "Ready";
@@ -228,11 +228,11 @@ namespace SYBELIA
 			List<string> s = new List<string>();
 			SqlDataReader Reader = null;
 			try {
-				var _with3 = SqlCon1;
+				var connection = SqlCon1;
 				// A connection string can only be changed while the connection is closed. Here the
 				// shared SqlCon1 is pointed at the current system each time.
-				_with3.ConnectionString = mdl_GIS_EA_Globals.GetConnectionString(CurrentSQLinstance, CurrentDatabaseName);
-				_with3.Open();
+				connection.ConnectionString = mdl_GIS_EA_Globals.GetConnectionString(CurrentSQLinstance, CurrentDatabaseName);
+				connection.Open();
 				Reader = SqlComGetSectDevices.ExecuteReader();
 				while (Reader.Read()) {
 					if (!Information.IsDBNull(Reader[0])) {

@@ -174,22 +174,19 @@ namespace SYBELIA
                 var revsSectionDesignation = ParseTypes(revsFields[0], 2);
                 var revsSectionTypesOpen = ParseTypes(revsFields[0], 3);
                 {
-                    ref var sectionTypes = ref revsSectionTypes;
-                    if (sectionTypes[0] == "")
+                    if (revsSectionTypes[0] == "")
                     {
-                        sectionTypes[0] = "O";
+                        revsSectionTypes[0] = "O";
                     }
 
-                    ref var sectionDesignation = ref revsSectionDesignation;
-                    if (sectionDesignation[0] == "")
+                    if (revsSectionDesignation[0] == "")
                     {
-                        sectionDesignation[0] = "C";
+                        revsSectionDesignation[0] = "C";
                     }
 
-                    ref var sectionTypesOpen = ref revsSectionTypesOpen;
-                    if (sectionTypesOpen[0] == "")
+                    if (revsSectionTypesOpen[0] == "")
                     {
-                        sectionTypesOpen[0] = "L";
+                        revsSectionTypesOpen[0] = "L";
                     }
                 }
                 while (currentFeature != null)
@@ -544,8 +541,7 @@ namespace SYBELIA
                 var modelSplit = ";";
                 int i1;
                 {
-                    var searchText = origString;
-                    i1 = Strings.InStr(searchText, modelSplit);
+                    i1 = Strings.InStr(origString, modelSplit);
                 }
 
                 if ((i1 != 0))
@@ -591,8 +587,7 @@ namespace SYBELIA
                 var modelSplit2 = ",";
                 int i1;
                 {
-                    var searchText = origString;
-                    i1 = Strings.InStr(searchText, modelSplit);
+                    i1 = Strings.InStr(origString, modelSplit);
                 }
 
                 if ((i1 != 0))
@@ -726,22 +721,21 @@ namespace SYBELIA
                 {
                     tempRow = DataViewMapEquip.AddNew();
                     {
-                        ref var equipRow = ref tempRow;
-                        equipRow["MapSectionType"] = sectionType;
+                        tempRow["MapSectionType"] = sectionType;
 
                         // 999 means "no device group", and the column is left null for such rows.
                         if (deviceGroup != 999)
                         {
                             // This is a device, so we want the device group too.
-                            equipRow["MapDeviceGroup"] = deviceGroup;
+                            tempRow["MapDeviceGroup"] = deviceGroup;
                         }
 
-                        equipRow["MapEquipType"] = equipType;
-                        equipRow["MapEquipDescription"] = equipDesc;
+                        tempRow["MapEquipType"] = equipType;
+                        tempRow["MapEquipDescription"] = equipDesc;
                         // Blank names are stored as "Empty Fields", so all blank names share one
                         // row for each type or group.
-                        equipRow["MapEquipName"] = modelName;
-                        equipRow.EndEdit();
+                        tempRow["MapEquipName"] = modelName;
+                        tempRow.EndEdit();
                     }
                 }
 
@@ -786,13 +780,12 @@ namespace SYBELIA
         {
             var tempRow = DataViewEmptyEquipFields.AddNew();
             {
-                ref var emptyFieldRow = ref tempRow;
-                emptyFieldRow["SectionType"] = sectionType;
-                emptyFieldRow["EquipType"] = equipType;
-                emptyFieldRow["DeviceGroup"] = deviceGroup;
-                emptyFieldRow["SectionName"] = sectionName;
-                emptyFieldRow["ColumnName"] = columnName;
-                emptyFieldRow.EndEdit();
+                tempRow["SectionType"] = sectionType;
+                tempRow["EquipType"] = equipType;
+                tempRow["DeviceGroup"] = deviceGroup;
+                tempRow["SectionName"] = sectionName;
+                tempRow["ColumnName"] = columnName;
+                tempRow.EndEdit();
             }
 
             if (equipType == 10)

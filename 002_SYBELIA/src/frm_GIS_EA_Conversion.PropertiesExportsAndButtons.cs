@@ -167,7 +167,6 @@ namespace SYBELIA
                 // ColCount is the highest column index, so the loop runs 1..ColCount inclusive and
                 // column 0 of tbl_STD is never written to the file.
                 int ColCount = DataSetSTDfile1.tbl_STD.Columns.Count - 1;
-                var stdTable = DataSetSTDfile1.tbl_STD;
 
                 FileWriter = File.CreateText(FilePath);
 
@@ -176,7 +175,7 @@ namespace SYBELIA
                 // regional settings.
                 string QT = "MILSOFT STD WM ASCII,001,GIS-2-EA,BLUEFIELD GRID CONSULTING," + DateTime.Now;
                 FileWriter.WriteLine(QT);
-                foreach (DataRow r in stdTable.Rows)
+                foreach (DataRow r in DataSetSTDfile1.tbl_STD.Rows)
                 {
                     StringBuilder lb = new StringBuilder();
 
@@ -285,9 +284,8 @@ namespace SYBELIA
             {
                 StreamWriter FileWriter;
                 int ColCount = DataSetMPTfile1.Tbl_MPT.Columns.Count - 1;
-                var mptTable = DataSetMPTfile1.Tbl_MPT;
                 FileWriter = File.CreateText(FilePath);
-                foreach (DataRow r in mptTable.Rows)
+                foreach (DataRow r in DataSetMPTfile1.Tbl_MPT.Rows)
                 {
                     StringBuilder lb = new StringBuilder();
                     string StrCol0 = "";
@@ -351,13 +349,12 @@ namespace SYBELIA
             {
                 StreamWriter FileWriter;
                 int ColCount = DataSetSEQfile1.tbl_SEQ.Columns.Count - 1;
-                var seqTable = DataSetSEQfile1.tbl_SEQ;
                 FileWriter = File.CreateText(FilePath);
                 // No comma separates the header text from the timestamp, so the two are joined
                 // into one field.
                 string QT = "MILSOFT STD WM ASCII,EQUIPMENT,001,GIS-2-EA,BLUEFIELD GRID CONSULTING" + DateTime.Now;
                 FileWriter.WriteLine(QT);
-                foreach (DataRow r in seqTable.Rows)
+                foreach (DataRow r in DataSetSEQfile1.tbl_SEQ.Rows)
                 {
                     // Rows already holding a header line are skipped so the file does not get a
                     // second header after the one written above.

@@ -228,11 +228,10 @@ namespace SYBELIA
 			List<string> s = new List<string>();
 			SqlDataReader Reader = null;
 			try {
-				var connection = SqlCon1;
 				// A connection string can only be changed while the connection is closed. Here the
 				// shared SqlCon1 is pointed at the current system each time.
-				connection.ConnectionString = mdl_GIS_EA_Globals.GetConnectionString(CurrentSQLinstance, CurrentDatabaseName);
-				connection.Open();
+				SqlCon1.ConnectionString = mdl_GIS_EA_Globals.GetConnectionString(CurrentSQLinstance, CurrentDatabaseName);
+				SqlCon1.Open();
 				Reader = SqlComGetSectDevices.ExecuteReader();
 				while (Reader.Read()) {
 					if (!Information.IsDBNull(Reader[0])) {

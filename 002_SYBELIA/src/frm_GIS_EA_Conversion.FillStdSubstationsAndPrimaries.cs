@@ -18,22 +18,21 @@ namespace SYBELIA
 			// Grown one slot per checked node, so the result holds only checked children of the
 			// root node, in tree order.
 			string[] result = null;
-			int num = 0;
-			int num2 = 0;
-			int num3 = this.TreeViewSubs.Nodes[0].Nodes.Count - 1;
-			for (int i = num2; i <= num3; i++)
+			int checkedCount = 0;
+			int lastNodeIndex = this.TreeViewSubs.Nodes[0].Nodes.Count - 1;
+			for (int i = 0; i <= lastNodeIndex; i++)
 			{
 				if (this.TreeViewSubs.Nodes[0].Nodes[i].Checked)
 				{
-					Array.Resize<string>(ref result, num + 1);
-					result[num] = this.TreeViewSubs.Nodes[0].Nodes[i].Text;
-					num++;
+					Array.Resize<string>(ref result, checkedCount + 1);
+					result[checkedCount] = this.TreeViewSubs.Nodes[0].Nodes[i].Text;
+					checkedCount++;
 				}
 			}
 			// Resizing to zero turns a null result into an empty array, so callers get an array
 			// even when nothing is checked; the message box is only a warning and the empty array
 			// is still returned.
-			Array.Resize<string>(ref result, num);
+			Array.Resize<string>(ref result, checkedCount);
 			if (result.Length == 0)
 			{
 				Interaction.MsgBox("No Substations were Checked!  Check a Substation and try again.", MsgBoxStyle.OkOnly, "No Subs Checked");
@@ -45,21 +44,20 @@ namespace SYBELIA
 		private string[] GetCheckedEquip()
 		{
 			string[] result = null;
-			int num = 0;
-			int num2 = 0;
-			int num3 = this.TreeViewSelectEquip.Nodes[0].Nodes.Count - 1;
-			for (int i = num2; i <= num3; i++)
+			int checkedCount = 0;
+			int lastNodeIndex = this.TreeViewSelectEquip.Nodes[0].Nodes.Count - 1;
+			for (int i = 0; i <= lastNodeIndex; i++)
 			{
 				if (this.TreeViewSelectEquip.Nodes[0].Nodes[i].Checked)
 				{
-					Array.Resize<string>(ref result, num + 1);
-					result[num] = this.TreeViewSelectEquip.Nodes[0].Nodes[i].Text;
-					num++;
+					Array.Resize<string>(ref result, checkedCount + 1);
+					result[checkedCount] = this.TreeViewSelectEquip.Nodes[0].Nodes[i].Text;
+					checkedCount++;
 				}
 			}
 			// Same trimming as for substations: with nothing checked the result becomes an empty
 			// array rather than null.
-			Array.Resize<string>(ref result, num);
+			Array.Resize<string>(ref result, checkedCount);
 			if (result.Length == 0)
 			{
 				Interaction.MsgBox("No Equipment was Checked!  Check 'Substations' and other Conductor/Equipment and try again.", MsgBoxStyle.OkOnly, "No Equipment Checked");
@@ -71,87 +69,84 @@ namespace SYBELIA
 			{
 				Interaction.MsgBox("'Substations' was not Checked!  Check 'Substations' and try again.", MsgBoxStyle.OkOnly, "Substations not Checked");
 			}
-			string text = "";
-			int num5 = result.Length - 1;
-			for (int i = 0; i <= num5; i++)
+			string missingItems = "";
+			int lastCheckedIndex = result.Length - 1;
+			for (int i = 0; i <= lastCheckedIndex; i++)
 			{
-				string text2 = "";
+				string layerSetup = "";
 				// Each known item is checked through the first Constant of its setup array. An
 				// empty setup value means no layer data, and the item name is collected into the
 				// message. Unknown node texts are skipped by the continue.
 				switch (result[i])
 				{
 				case "Substations":
-					text2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_SubArray[0]);
+					layerSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_SubArray[0]);
 					break;
 				case "Primary Conductors (1)":
-					text2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC1Array[0]);
+					layerSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC1Array[0]);
 					break;
 				case "Primary Conductors (2)":
-					text2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC2Array[0]);
+					layerSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC2Array[0]);
 					break;
 				case "Secondary Conductors (1)":
-					text2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_SC1Array[0]);
+					layerSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_SC1Array[0]);
 					break;
 				case "Secondary Conductors (2)":
-					text2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_SC2Array[0]);
+					layerSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_SC2Array[0]);
 					break;
 				case "Consumer Leaders":
-					text2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_LdrArray[0]);
+					layerSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_LdrArray[0]);
 					break;
 				case "Reclosers":
-					text2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_RclArray[0]);
+					layerSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_RclArray[0]);
 					break;
 				case "Fuses":
-					text2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_FuseArray[0]);
+					layerSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_FuseArray[0]);
 					break;
 				case "Sectionalizers":
-					text2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_SecArray[0]);
+					layerSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_SecArray[0]);
 					break;
 				case "Other Overcurrent Devices":
-					text2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_OCDArray[0]);
+					layerSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_OCDArray[0]);
 					break;
 				case "Regulators":
-					text2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_RegArray[0]);
+					layerSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_RegArray[0]);
 					break;
 				case "Capacitors":
-					text2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_CapArray[0]);
+					layerSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_CapArray[0]);
 					break;
 				case "Transformers":
-					text2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_XfmrArray[0]);
+					layerSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_XfmrArray[0]);
 					break;
 				case "Switches/Open Points":
-					text2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_SwitchArray[0]);
+					layerSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_SwitchArray[0]);
 					break;
 				case "Consumers":
-					text2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_ConArray[0]);
+					layerSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_ConArray[0]);
 					break;
 				default:
 					continue;
 				}
-				if (text2 == "")
+				if (layerSetup == "")
 				{
 					// Chr(13) puts each missing item on its own line in the message box text.
-					text = text + result[i] + Strings.Chr(13);
+					missingItems = missingItems + result[i] + Strings.Chr(13);
 				}
 			}
-			string[] result2;
-			if (text != "")
+			string[] checkedOrError;
+			if (missingItems != "")
 			{
-				string text4 = "The conductor/equipment listed below was checked but no layer data was found." + Strings.Chr(13) + "Uncheck the applicable conductor/equipment or modify the setup parameters and try again." + Strings.Chr(13) + Strings.Chr(13);
-				Interaction.MsgBox(text4 + text, MsgBoxStyle.OkOnly, "Process Terminated");
+				string messageHeader = "The conductor/equipment listed below was checked but no layer data was found." + Strings.Chr(13) + "Uncheck the applicable conductor/equipment or modify the setup parameters and try again." + Strings.Chr(13) + Strings.Chr(13);
+				Interaction.MsgBox(messageHeader + missingItems, MsgBoxStyle.OkOnly, "Process Terminated");
 				// Callers get the single element "Error" instead of the checked list when any
 				// checked item has no setup value.
-				string[] array = new string[1];
-				int num4 = 0;
-				array[num4] = "Error";
-				result2 = array;
+				checkedOrError = new string[] { "Error" };
 			}
 			else
 			{
-				result2 = result;
+				checkedOrError = result;
 			}
-			return result2;
+			return checkedOrError;
 		}
 
 		/// <summary>
@@ -167,34 +162,30 @@ namespace SYBELIA
 			string result;
 			try
 			{
-				string text = ",";
 				// Without a comma the whole string is the owner, so index 0 returns it and any
 				// other index returns an empty string.
-				int num = Constant.IndexOf(text);
-				if (num != -1)
+				int commaIndex = Constant.IndexOf(",");
+				if (commaIndex != -1)
 				{
 					// The split is on comma plus space. A value written with a bare comma gives
 					// one element, so index 1 or 2 throws and falls to the catch, which returns
 					// Constant.
-					string[] array = Strings.Split(Constant, ", ", -1, CompareMethod.Text);
+					string[] nameParts = Strings.Split(Constant, ", ", -1, CompareMethod.Text);
 					switch (ReturnText)
 					{
 					case 0:
 					{
-						string text2 = array[0];
-						result = text2;
+						result = nameParts[0];
 						return result;
 					}
 					case 1:
 					{
-						string text2 = array[1];
-						result = text2;
+						result = nameParts[1];
 						return result;
 					}
 					case 2:
 					{
-						string text2 = array[2];
-						result = text2;
+						result = nameParts[2];
 						return result;
 					}
 					// An index other than 0, 1 or 2 returns the input unchanged.
@@ -230,7 +221,6 @@ namespace SYBELIA
 		private bool GetSetupIsField(string Constant)
 		{
 			bool result = false;
-			bool result2;
 			try
 			{
 				// Find needs the view sorted on the searched column. Setting Sort again on each
@@ -238,43 +228,39 @@ namespace SYBELIA
 				this.DataView1.Sort = "Constant";
 				// When Constant is not found, Find returns -1. Indexing with it throws, the
 				// message box shows, and false is returned.
-				int num = this.DataView1.Find(Constant);
+				int rowIndex = this.DataView1.Find(Constant);
 				// A DBNull flag is read as false, meaning the setup value is used as a literal
 				// value, not as a field name.
-				bool result3 = Information.IsDBNull(this.DataView1[num]["FieldOrConstant"]);
-				if (!result3)
+				if (!Information.IsDBNull(this.DataView1[rowIndex]["FieldOrConstant"]))
 				{
-					result = Convert.ToBoolean(this.DataView1[num]["FieldOrConstant"]);
+					result = Convert.ToBoolean(this.DataView1[rowIndex]["FieldOrConstant"]);
 				}
 			}
 			catch (Exception)
 			{
 				MessageBox.Show("Function GetSetupIsField " + Constant);
 			}
-			result2 = result;
-			return result2;
+			return result;
 		}
 
 		/// <param name="Constant">The layers existing value's Constant from the EA setup.</param>
 		/// <returns>The Value from the setup for a model value, can be NULL, which means FC or field was not found.</returns>
 		private string GetSetupValue(string Constant)
 		{
-			string text = "";
-			string result;
+			string setupValue = "";
 			try
 			{
 				this.DataView1.Sort = "Constant";
 				// When Constant is not found, the row access throws and the method returns an
 				// empty string. Callers treat an empty string as "no layer data".
-				int num = this.DataView1.Find(Constant);
-				text = this.DataView1[num]["Value"].ToString();
+				int rowIndex = this.DataView1.Find(Constant);
+				setupValue = this.DataView1[rowIndex]["Value"].ToString();
 			}
 			catch (Exception)
 			{
 				MessageBox.Show("Function GetSetupValue " + Constant);
 			}
-			result = text;
-			return result;
+			return setupValue;
 		}
 
 		/// <summary>
@@ -290,7 +276,6 @@ namespace SYBELIA
 		private double GetLatLong(IGeometry _inGeo, string _latOrlong, IFeature _inFeature)
 		{
 			double result = 0.0;
-			double result2;
 			try
 			{
 				// A SpatialReferenceEnvironment is created through its ProgID for each call. Code
@@ -300,14 +285,13 @@ namespace SYBELIA
 				ISpatialReferenceFactory spatialReferenceFactory = (ISpatialReferenceFactory)instance;
 				IGeographicCoordinateSystem geographicCoordinateSystem = spatialReferenceFactory.CreateGeographicCoordinateSystem(4326);
 				IPoint point = new PointClass();
-				ISpatialReference left = geographicCoordinateSystem;
+				ISpatialReference targetReference = geographicCoordinateSystem;
 				// Lines and other non-point shapes are reduced to the end point of the feature's
 				// shape, read as an ICurve. A shape that is not a curve fails the cast and returns
 				// 0.
 				if (_inGeo.GeometryType != esriGeometryType.esriGeometryPoint)
 				{
-					IFeature feature = _inFeature;
-					ICurve curve = (ICurve)feature.Shape;
+					ICurve curve = (ICurve)_inFeature.Shape;
 					point = curve.ToPoint;
 				}
 				else
@@ -318,24 +302,23 @@ namespace SYBELIA
 				// The point is given the input geometry's spatial reference before projecting.
 				// Project needs a known source reference to transform.
 				geometry.SpatialReference = _inGeo.SpatialReference;
-				geometry.Project(left);
-				IPoint point2 = new PointClass();
-				point2 = (geometry as IPoint);
+				geometry.Project(targetReference);
+				IPoint projectedPoint = new PointClass();
+				projectedPoint = (geometry as IPoint);
 				// Only "Lat" and "Long" are recognised and matched by exact case. Any other text,
 				// null, or an exception returns 0.0.
-				string latOrlong = _latOrlong;
-				if (latOrlong != null)
+				if (_latOrlong != null)
 				{
-					if (!(latOrlong == "Lat"))
+					if (!(_latOrlong == "Lat"))
 					{
-						if (latOrlong == "Long")
+						if (_latOrlong == "Long")
 						{
-							result = point2.X;
+							result = projectedPoint.X;
 						}
 					}
 					else
 					{
-						result = point2.Y;
+						result = projectedPoint.Y;
 					}
 				}
 			}
@@ -343,8 +326,7 @@ namespace SYBELIA
 			{
 				MessageBox.Show(ex.Message + " Method GetLatLong");
 			}
-			result2 = result;
-			return result2;
+			return result;
 		}
 
 		/// <summary>
@@ -375,56 +357,54 @@ namespace SYBELIA
 					}
 					if (DomainCode == domainValue)
 					{
-						string constant;
+						string sectionId;
 						// The node name is "Sub" plus either the value of the feature field named
 						// in the setup, or the setup's literal value.
 						if (this.GetSetupIsField(mdl_GIS_EA_Globals.g_SubArray[1]))
 						{
-							constant = "Sub" + feature.get_Value(feature.Fields.FindField(this.GetSetupValue(mdl_GIS_EA_Globals.g_SubArray[1]))).ToString();
+							sectionId = "Sub" + feature.get_Value(feature.Fields.FindField(this.GetSetupValue(mdl_GIS_EA_Globals.g_SubArray[1]))).ToString();
 						}
 						else
 						{
-							constant = "Sub" + this.GetSetupValue(mdl_GIS_EA_Globals.g_SubArray[1]);
+							sectionId = "Sub" + this.GetSetupValue(mdl_GIS_EA_Globals.g_SubArray[1]);
 						}
 						// The cast assumes substation features are points; any other shape throws
 						// and ends the whole loop through the catch.
 						IPoint point = (IPoint)feature.Shape;
-						this.FillCoordTblPoints(point, constant, "");
-						DataRowView dataRowView = this.DataViewStd.AddNew();
-						dataRowView["A0"] = this.mSubTracker;
-						dataRowView["A1"] = constant;
-						dataRowView["A2"] = "9";
-						dataRowView["A3"] = "7";
-						IGeometry shapeCopy = feature.ShapeCopy;
-						dataRowView["Lat"] = this.GetLatLong(shapeCopy, "Lat", feature);
-						IGeometry shapeCopy2 = feature.ShapeCopy;
-						dataRowView["Long"] = this.GetLatLong(shapeCopy2, "Long", feature);
+						this.FillCoordTblPoints(point, sectionId, "");
+						DataRowView newRow = this.DataViewStd.AddNew();
+						newRow["A0"] = this.mSubTracker;
+						newRow["A1"] = sectionId;
+						newRow["A2"] = "9";
+						newRow["A3"] = "7";
+						newRow["Lat"] = this.GetLatLong(feature.ShapeCopy, "Lat", feature);
+						newRow["Long"] = this.GetLatLong(feature.ShapeCopy, "Long", feature);
 						// The projected-space X/Y are rounded to mXYTolerance decimal places with
 						// midpoint away from zero. With 2 places, 1234.565 becomes 1234.57.
-						dataRowView["A6"] = decimal.Round((decimal)point.X, this.mXYTolerance, MidpointRounding.AwayFromZero);
-						dataRowView["A7"] = decimal.Round((decimal)point.Y, this.mXYTolerance, MidpointRounding.AwayFromZero);
-						string text;
+						newRow["A6"] = decimal.Round((decimal)point.X, this.mXYTolerance, MidpointRounding.AwayFromZero);
+						newRow["A7"] = decimal.Round((decimal)point.Y, this.mXYTolerance, MidpointRounding.AwayFromZero);
+						string substationId;
 						if (this.GetSetupIsField(mdl_GIS_EA_Globals.g_SubArray[2]))
 						{
-							text = feature.get_Value(feature.Fields.FindField(this.GetSetupValue(mdl_GIS_EA_Globals.g_SubArray[2]))).ToString();
+							substationId = feature.get_Value(feature.Fields.FindField(this.GetSetupValue(mdl_GIS_EA_Globals.g_SubArray[2]))).ToString();
 						}
 						else
 						{
-							text = this.GetSetupValue(mdl_GIS_EA_Globals.g_SubArray[2]);
+							substationId = this.GetSetupValue(mdl_GIS_EA_Globals.g_SubArray[2]);
 						}
 						// A blank ID writes "0" and leaves CurrentSubstationID as it was. Only a
 						// real ID replaces it, so the conductors processed next are tagged with
 						// the last non-blank substation.
-						if (text == "" || text == " " || Information.IsDBNull(text))
+						if (substationId == "" || substationId == " " || Information.IsDBNull(substationId))
 						{
-							dataRowView["X11"] = "0";
+							newRow["X11"] = "0";
 						}
 						else
 						{
-							dataRowView["X11"] = text;
-							this.CurrentSubstationID = dataRowView["X11"].ToString();
+							newRow["X11"] = substationId;
+							this.CurrentSubstationID = newRow["X11"].ToString();
 						}
-						dataRowView.EndEdit();
+						newRow.EndEdit();
 					}
 					feature = FeatCursor.NextFeature();
 				}
@@ -447,32 +427,28 @@ namespace SYBELIA
 			try
 			{
 				IFeature feature = FeatCursor.NextFeature();
-				int num = 1;
-				int constant = this.mSubTracker;
+				int subTracker = this.mSubTracker;
 				// Setup values are read once before the loop. Elements 1 to 3 of g_PC1Array give
 				// the name source, the phase-type source and the phase source.
-				string setupValue = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC1Array[num]);
-				bool setupIsField = this.GetSetupIsField(mdl_GIS_EA_Globals.g_PC1Array[num]);
-				num++;
-				string setupValue2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC1Array[num]);
-				bool setupIsField2 = this.GetSetupIsField(mdl_GIS_EA_Globals.g_PC1Array[num]);
-				num++;
-				string setupValue3 = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC1Array[num]);
-				bool setupIsField3 = this.GetSetupIsField(mdl_GIS_EA_Globals.g_PC1Array[num]);
-				num++;
-				string text = this.ParseFieldName(setupValue2, 0);
-				string[] array = this.ParseTypes(setupValue2, 1);
-				string[] array2 = this.ParseTypes(setupValue2, 2);
+				string sectionIdSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC1Array[1]);
+				bool sectionIdIsField = this.GetSetupIsField(mdl_GIS_EA_Globals.g_PC1Array[1]);
+				string sectionTypeSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC1Array[2]);
+				bool sectionTypeIsField = this.GetSetupIsField(mdl_GIS_EA_Globals.g_PC1Array[2]);
+				string phaseSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC1Array[3]);
+				bool phaseIsField = this.GetSetupIsField(mdl_GIS_EA_Globals.g_PC1Array[3]);
+				string sectionTypeField = this.ParseFieldName(sectionTypeSetup, 0);
+				string[] overheadTypes = this.ParseTypes(sectionTypeSetup, 1);
+				string[] undergroundTypes = this.ParseTypes(sectionTypeSetup, 2);
 				// An empty first entry in the parsed type lists falls back to "0" for the first
 				// list and "1" for the second, the same literals checked for a constant setup
 				// value below.
-				if (array[0] == "")
+				if (overheadTypes[0] == "")
 				{
-					array[0] = "0";
+					overheadTypes[0] = "0";
 				}
-				if (array2[0] == "")
+				if (undergroundTypes[0] == "")
 				{
-					array2[0] = "1";
+					undergroundTypes[0] = "1";
 				}
 				while (feature != null)
 				{
@@ -488,97 +464,95 @@ namespace SYBELIA
 					if (DomainCode == domainValue)
 					{
 						ICurve curve = (ICurve)feature.Shape;
-						string text2;
-						if (setupIsField)
+						string sectionId;
+						if (sectionIdIsField)
 						{
-							text2 = "PC1" + feature.get_Value(feature.Fields.FindField(setupValue)).ToString();
+							sectionId = "PC1" + feature.get_Value(feature.Fields.FindField(sectionIdSetup)).ToString();
 						}
 						else
 						{
-							text2 = "PC1" + setupValue;
+							sectionId = "PC1" + sectionIdSetup;
 						}
 						// The cast to IGeometryCollection assumes a polyline-type shape. Other
 						// shapes throw and stop the rest of the cursor.
-						this.FillMptAndCoordTbls(curve, (IGeometryCollection)curve, text2);
-						DataRowView dataRowView = this.DataViewStd.AddNew();
+						this.FillMptAndCoordTbls(curve, (IGeometryCollection)curve, sectionId);
+						DataRowView newRow = this.DataViewStd.AddNew();
 						// Each conductor takes the ID of the most recently filled substation, so
 						// substations must be filled before conductors.
-						dataRowView["X11"] = this.CurrentSubstationID;
-						dataRowView["A0"] = constant;
-						dataRowView["A1"] = text2;
-						string text3;
-						if (setupIsField2)
+						newRow["X11"] = this.CurrentSubstationID;
+						newRow["A0"] = subTracker;
+						newRow["A1"] = sectionId;
+						string sectionType;
+						if (sectionTypeIsField)
 						{
-							text3 = feature.get_Value(feature.Fields.FindField(text)).ToString();
+							sectionType = feature.get_Value(feature.Fields.FindField(sectionTypeField)).ToString();
 							// Field values in the first type list map to "1" and those in the
 							// second to "3". A value in neither list is written through unchanged.
-							if (Array.IndexOf<string>(array, text3) != -1)
+							if (Array.IndexOf<string>(overheadTypes, sectionType) != -1)
 							{
-								text3 = "1";
+								sectionType = "1";
 							}
-							else if (Array.IndexOf<string>(array2, text3) != -1)
+							else if (Array.IndexOf<string>(undergroundTypes, sectionType) != -1)
 							{
-								text3 = "3";
+								sectionType = "3";
 							}
 						}
-						else if (setupValue2 == "0")
+						else if (sectionTypeSetup == "0")
 						{
-							text3 = "1";
+							sectionType = "1";
 						}
-						else if (setupValue2 == "1")
+						else if (sectionTypeSetup == "1")
 						{
-							text3 = "3";
-						}
-						else
-						{
-							text3 = "1";
-						}
-						if (text3 == "" || text3 == " " || Information.IsDBNull(text3))
-						{
-							dataRowView["A2"] = "1";
+							sectionType = "3";
 						}
 						else
 						{
-							dataRowView["A2"] = text3;
+							sectionType = "1";
 						}
-						string text4;
-						if (setupIsField3)
+						if (sectionType == "" || sectionType == " " || Information.IsDBNull(sectionType))
 						{
-							text4 = feature.get_Value(feature.Fields.FindField(setupValue3)).ToString();
+							newRow["A2"] = "1";
 						}
 						else
 						{
-							text4 = setupValue3;
+							newRow["A2"] = sectionType;
+						}
+						string phase;
+						if (phaseIsField)
+						{
+							phase = feature.get_Value(feature.Fields.FindField(phaseSetup)).ToString();
+						}
+						else
+						{
+							phase = phaseSetup;
 						}
 						// An empty or single-space phase falls back to "7", the same default used
 						// for substations.
-						if (text4 == "" || text4 == " " || Information.IsDBNull(text4))
+						if (phase == "" || phase == " " || Information.IsDBNull(phase))
 						{
-							dataRowView["A3"] = "7";
+							newRow["A3"] = "7";
 						}
 						else
 						{
-							dataRowView["A3"] = text4;
+							newRow["A3"] = phase;
 						}
-						string text5 = dataRowView["A3"].ToString();
+						string phaseCode = newRow["A3"].ToString();
 						// A phase starting with A, B or C (case-sensitive) is converted by
 						// PhaseLetterToNumber. Values already numeric are kept as they are.
-						if (Operators.LikeString(text5, "[A-C]*", CompareMethod.Binary))
+						if (Operators.LikeString(phaseCode, "[A-C]*", CompareMethod.Binary))
 						{
-							text5 = mdl_GIS_EA_Globals.PhaseLetterToNumber(text5);
-							dataRowView["A3"] = text5;
+							phaseCode = mdl_GIS_EA_Globals.PhaseLetterToNumber(phaseCode);
+							newRow["A3"] = phaseCode;
 						}
-						dataRowView["A4"] = "";
-						IGeometry shapeCopy = feature.ShapeCopy;
-						dataRowView["Lat"] = this.GetLatLong(shapeCopy, "Lat", feature);
-						IGeometry shapeCopy2 = feature.ShapeCopy;
-						dataRowView["Long"] = this.GetLatLong(shapeCopy2, "Long", feature);
+						newRow["A4"] = "";
+						newRow["Lat"] = this.GetLatLong(feature.ShapeCopy, "Lat", feature);
+						newRow["Long"] = this.GetLatLong(feature.ShapeCopy, "Long", feature);
 						// Coordinates are taken from the line's end point, matching the point
 						// GetLatLong projects for non-point shapes.
-						dataRowView["A6"] = decimal.Round((decimal)curve.ToPoint.X, this.mXYTolerance, MidpointRounding.AwayFromZero);
-						dataRowView["A7"] = decimal.Round((decimal)curve.ToPoint.Y, this.mXYTolerance, MidpointRounding.AwayFromZero);
-						dataRowView["A8"] = "";
-						dataRowView.EndEdit();
+						newRow["A6"] = decimal.Round((decimal)curve.ToPoint.X, this.mXYTolerance, MidpointRounding.AwayFromZero);
+						newRow["A7"] = decimal.Round((decimal)curve.ToPoint.Y, this.mXYTolerance, MidpointRounding.AwayFromZero);
+						newRow["A8"] = "";
+						newRow.EndEdit();
 					}
 					feature = FeatCursor.NextFeature();
 				}
@@ -601,29 +575,25 @@ namespace SYBELIA
 			try
 			{
 				IFeature feature = FeatCursor.NextFeature();
-				int num = 1;
-				int constant = this.mSubTracker;
+				int subTracker = this.mSubTracker;
 				// The steps below match FillStdTblPC1 but use g_PC2Array and the "PC2" prefix, so
 				// a change to one method likely belongs in the other too.
-				string setupValue = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC2Array[num]);
-				bool setupIsField = this.GetSetupIsField(mdl_GIS_EA_Globals.g_PC2Array[num]);
-				num++;
-				string setupValue2 = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC2Array[num]);
-				bool setupIsField2 = this.GetSetupIsField(mdl_GIS_EA_Globals.g_PC2Array[num]);
-				num++;
-				string setupValue3 = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC2Array[num]);
-				bool setupIsField3 = this.GetSetupIsField(mdl_GIS_EA_Globals.g_PC2Array[num]);
-				num++;
-				string text = this.ParseFieldName(setupValue2, 0);
-				string[] array = this.ParseTypes(setupValue2, 1);
-				string[] array2 = this.ParseTypes(setupValue2, 2);
-				if (array[0] == "")
+				string sectionIdSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC2Array[1]);
+				bool sectionIdIsField = this.GetSetupIsField(mdl_GIS_EA_Globals.g_PC2Array[1]);
+				string sectionTypeSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC2Array[2]);
+				bool sectionTypeIsField = this.GetSetupIsField(mdl_GIS_EA_Globals.g_PC2Array[2]);
+				string phaseSetup = this.GetSetupValue(mdl_GIS_EA_Globals.g_PC2Array[3]);
+				bool phaseIsField = this.GetSetupIsField(mdl_GIS_EA_Globals.g_PC2Array[3]);
+				string sectionTypeField = this.ParseFieldName(sectionTypeSetup, 0);
+				string[] overheadTypes = this.ParseTypes(sectionTypeSetup, 1);
+				string[] undergroundTypes = this.ParseTypes(sectionTypeSetup, 2);
+				if (overheadTypes[0] == "")
 				{
-					array[0] = "0";
+					overheadTypes[0] = "0";
 				}
-				if (array2[0] == "")
+				if (undergroundTypes[0] == "")
 				{
-					array2[0] = "1";
+					undergroundTypes[0] = "1";
 				}
 				while (feature != null)
 				{
@@ -639,85 +609,83 @@ namespace SYBELIA
 					if (DomainCode == domainValue)
 					{
 						ICurve curve = (ICurve)feature.Shape;
-						string text2;
-						if (setupIsField)
+						string sectionId;
+						if (sectionIdIsField)
 						{
-							text2 = "PC2" + feature.get_Value(feature.Fields.FindField(setupValue)).ToString();
+							sectionId = "PC2" + feature.get_Value(feature.Fields.FindField(sectionIdSetup)).ToString();
 						}
 						else
 						{
-							text2 = "PC2" + setupValue;
+							sectionId = "PC2" + sectionIdSetup;
 						}
-						this.FillMptAndCoordTbls(curve, (IGeometryCollection)curve, text2);
-						DataRowView dataRowView = this.DataViewStd.AddNew();
-						dataRowView["X11"] = this.CurrentSubstationID;
-						dataRowView["A0"] = constant;
-						dataRowView["A1"] = text2;
-						string text3;
-						if (setupIsField2)
+						this.FillMptAndCoordTbls(curve, (IGeometryCollection)curve, sectionId);
+						DataRowView newRow = this.DataViewStd.AddNew();
+						newRow["X11"] = this.CurrentSubstationID;
+						newRow["A0"] = subTracker;
+						newRow["A1"] = sectionId;
+						string sectionType;
+						if (sectionTypeIsField)
 						{
-							text3 = feature.get_Value(feature.Fields.FindField(text)).ToString();
-							if (Array.IndexOf<string>(array, text3) != -1)
+							sectionType = feature.get_Value(feature.Fields.FindField(sectionTypeField)).ToString();
+							if (Array.IndexOf<string>(overheadTypes, sectionType) != -1)
 							{
-								text3 = "1";
+								sectionType = "1";
 							}
-							else if (Array.IndexOf<string>(array2, text3) != -1)
+							else if (Array.IndexOf<string>(undergroundTypes, sectionType) != -1)
 							{
-								text3 = "3";
+								sectionType = "3";
 							}
 						}
-						else if (setupValue2 == "0")
+						else if (sectionTypeSetup == "0")
 						{
-							text3 = "1";
+							sectionType = "1";
 						}
-						else if (setupValue2 == "1")
+						else if (sectionTypeSetup == "1")
 						{
-							text3 = "3";
-						}
-						else
-						{
-							text3 = "1";
-						}
-						if (text3 == "" || text3 == " " || Information.IsDBNull(text3))
-						{
-							dataRowView["A2"] = "1";
+							sectionType = "3";
 						}
 						else
 						{
-							dataRowView["A2"] = text3;
+							sectionType = "1";
 						}
-						string text4;
-						if (setupIsField3)
+						if (sectionType == "" || sectionType == " " || Information.IsDBNull(sectionType))
 						{
-							text4 = feature.get_Value(feature.Fields.FindField(setupValue3)).ToString();
+							newRow["A2"] = "1";
 						}
 						else
 						{
-							text4 = setupValue3;
+							newRow["A2"] = sectionType;
 						}
-						if (text4 == "" || text4 == " " || Information.IsDBNull(text4))
+						string phase;
+						if (phaseIsField)
 						{
-							dataRowView["A3"] = "7";
+							phase = feature.get_Value(feature.Fields.FindField(phaseSetup)).ToString();
 						}
 						else
 						{
-							dataRowView["A3"] = text4;
+							phase = phaseSetup;
 						}
-						string text5 = dataRowView["A3"].ToString();
-						if (Operators.LikeString(text5, "[A-C]*", CompareMethod.Binary))
+						if (phase == "" || phase == " " || Information.IsDBNull(phase))
 						{
-							text5 = mdl_GIS_EA_Globals.PhaseLetterToNumber(text5);
-							dataRowView["A3"] = text5;
+							newRow["A3"] = "7";
 						}
-						dataRowView["A4"] = "";
-						IGeometry shapeCopy = feature.ShapeCopy;
-						dataRowView["Lat"] = this.GetLatLong(shapeCopy, "Lat", feature);
-						IGeometry shapeCopy2 = feature.ShapeCopy;
-						dataRowView["Long"] = this.GetLatLong(shapeCopy2, "Long", feature);
-						dataRowView["A6"] = decimal.Round((decimal)curve.ToPoint.X, this.mXYTolerance, MidpointRounding.AwayFromZero);
-						dataRowView["A7"] = decimal.Round((decimal)curve.ToPoint.Y, this.mXYTolerance, MidpointRounding.AwayFromZero);
-						dataRowView["A8"] = "";
-						dataRowView.EndEdit();
+						else
+						{
+							newRow["A3"] = phase;
+						}
+						string phaseCode = newRow["A3"].ToString();
+						if (Operators.LikeString(phaseCode, "[A-C]*", CompareMethod.Binary))
+						{
+							phaseCode = mdl_GIS_EA_Globals.PhaseLetterToNumber(phaseCode);
+							newRow["A3"] = phaseCode;
+						}
+						newRow["A4"] = "";
+						newRow["Lat"] = this.GetLatLong(feature.ShapeCopy, "Lat", feature);
+						newRow["Long"] = this.GetLatLong(feature.ShapeCopy, "Long", feature);
+						newRow["A6"] = decimal.Round((decimal)curve.ToPoint.X, this.mXYTolerance, MidpointRounding.AwayFromZero);
+						newRow["A7"] = decimal.Round((decimal)curve.ToPoint.Y, this.mXYTolerance, MidpointRounding.AwayFromZero);
+						newRow["A8"] = "";
+						newRow.EndEdit();
 					}
 					feature = FeatCursor.NextFeature();
 				}

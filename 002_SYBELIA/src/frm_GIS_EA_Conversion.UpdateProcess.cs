@@ -240,8 +240,6 @@ namespace SYBELIA
 						}
 					}
 				}
-				Reader.Close();
-				SqlCon1.Close();
 			} catch (Exception ex) {
 				// Any failure shows a message and returns whatever had been collected up to that
 				// point, possibly nothing. The caller still starts the jobs with that list.

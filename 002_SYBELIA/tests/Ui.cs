@@ -22,10 +22,12 @@ namespace SYBELIA.Tests
         }
 
         /// <summary>Runs the action; answers each MsgBox with the given result and each file dialog with the
-        /// given file (typed into its name box, then its Open/Save button). Returns the box texts shown.</summary>
+        /// given file (typed into its name box, then its Open/Save button), answering the boxes that button opens too.
+        /// Returns the box texts shown.</summary>
         public static List<string> Answering(Action action, DialogResult answer = DialogResult.OK, string file = null)
         {
             var shown = new List<string>();
+            bool clicking = false;
             var timer = new Timer { Interval = 50 };
             timer.Tick += (s, e) =>
             {
@@ -36,11 +38,13 @@ namespace SYBELIA.Tests
                         shown.Add((string)f.GetType().GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(f));
                         f.DialogResult = answer;
                     }
-                    else if (f.GetType().Name == "DialogForm" && file != null)
+                    else if (f.GetType().Name == "DialogForm" && file != null && !clicking)
                     {
                         object dialog = f.GetType().GetField("owner", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(f);
                         ((ComboBox)Field(dialog, "fileNameComboBox")).Text = file;
-                        ((Button)Field(dialog, "openSaveButton")).PerformClick();
+                        // Clicked after this tick, so the timer also answers a box the click opens (an overwrite prompt).
+                        clicking = true;
+                        f.BeginInvoke((Action)(() => { try { ((Button)Field(dialog, "openSaveButton")).PerformClick(); } finally { clicking = false; } }));
                     }
                 }
             };

@@ -116,9 +116,8 @@ namespace SYBELIA.Tests
             using (var wizard = NewWizard())
             {
                 string csv = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() + ".csv");
-                // The outer answer confirms the save dialog's overwrite prompt on the second export.
                 for (int i = 0; i < 2; i++)
-                    Ui.Answering(() => Ui.Answering(() => Field<ToolStripButton>(wizard, "toolStripButton1").PerformClick(), file: csv));
+                    Ui.Answering(() => Field<ToolStripButton>(wizard, "toolStripButton1").PerformClick(), file: csv);
                 Assert.Equal(1 + Model.GetLength(0), File.ReadAllLines(csv).Length);
                 AddSystem(wizard, sql, false);
                 Assert.Empty(RunUpdate(wizard, 1));

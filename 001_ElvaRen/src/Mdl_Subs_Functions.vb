@@ -38,7 +38,7 @@ Module Mdl_Subs_Functions
                                 MsgBox("Missing File pwrtools.xml", , "Missing File")
                             End If
                     End Select
-                Case APPLICATION_DIR & APPLICATION_DIR & LAYERS_FILE
+                Case APPLICATION_DIR & LAYERS_FILE
                     Select Case _ndestr
                         Case "LayerName"
                             If File.Exists(APPLICATION_DIR & LAYERS_FILE) Then
@@ -71,7 +71,7 @@ Module Mdl_Subs_Functions
                                 expression = navigator.Compile("//ns:Logging/ns:Mail/ns:Address")
                                 expression.SetContext(nsmgr)
                                 Dim nodes As System.Xml.XPath.XPathNodeIterator = navigator.Select(expression)
-                                nodes.MoveNext()
+                                If Not nodes.MoveNext() Then Return ""
                                 Return nodes.Current.Value.ToString
                             Else
                                 MsgBox("Missing File pwrtools.xml", , "Missing File")

@@ -120,6 +120,7 @@ Public Class run_trace
 
         pNetAnalysisExt = m_netw
         pGeometricNetwork = pNetAnalysisExt.CurrentNetwork
+        If pGeometricNetwork Is Nothing Then Exit Sub
         pUtilityNetwork = pGeometricNetwork.Network
         ' A new solver per run, tied to the current network.
         pTraceFlowSolverGEN = New TraceFlowSolver
@@ -177,9 +178,8 @@ Public Class run_trace
 
         'Now do the trace - gather junction and edge flags and put them into a selection
         For lFlagIndex = 0 To lEdgeFlagCount - 1
-            ' The first argument is the number of origins. One flag is set per pass, so each flag
-            ' is traced on its own.
-            pTraceFlowSolver.PutEdgeOrigins(1, pEdgeFlags(lFlagIndex))
+            ' All edge flags are set as origins together, so the trace covers every flag.
+            CType(pTraceFlowSolver, ITraceFlowSolverGEN).PutEdgeOrigins(pEdgeFlags)
             pTraceTasks = m_netw
             pFlowElements = pTraceTasks.TraceFlowElements
             ' Downstream trace. The element kinds returned are taken from the extension's current
@@ -212,7 +212,7 @@ Public Class run_trace
         Next
 
         For lFlagIndex = 0 To lJunctionFlagCount - 1
-            pTraceFlowSolver.PutJunctionOrigins(1, pJunctionFlags(lFlagIndex))
+            CType(pTraceFlowSolver, ITraceFlowSolverGEN).PutJunctionOrigins(pJunctionFlags)
             pTraceTasks = m_netw
             pFlowElements = pTraceTasks.TraceFlowElements
             pTraceFlowSolver.FindFlowElements(esriFlowMethod.esriFMDownstream, pFlowElements, pResultJunctions, pResultEdges)

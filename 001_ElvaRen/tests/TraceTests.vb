@@ -22,14 +22,18 @@ Public Class TraceTests
         "<feature oid='3' coords='2,0 3,1'/><feature oid='4' coords='2,0 3,-1'/><feature oid='5' coords='0,0 0,-2'/>" &
         "<feature oid='6' coords='1,0 1,-1'/></layer></map>"
 
-    ' A user's trace: select the device, Place Flags, then Outage Trace Tool; returns the window it opened.
-    Private Shared Function TraceFrom(device As String) As ElvaRen.SelectedWin
+    Private Shared Function LoadMap() As ESRI.ArcGIS.Framework.Application
         Dim file = Path.GetTempFileName()
         System.IO.File.WriteAllText(file, MapXml)
         Dim app = MapFile.Load(file)
         Dim host As New Form
         app.HostHandle = host.Handle.ToInt32()
-        app.Map.FindLayer(device).SetSelection({1}, False)
+        Return app
+    End Function
+
+    ' A user's trace: select the features, Place Flags, then Outage Trace Tool; returns the window it opened.
+    Private Shared Function TraceFrom(app As ESRI.ArcGIS.Framework.Application, device As String, ParamArray oids() As Integer) As ElvaRen.SelectedWin
+        app.Map.FindLayer(device).SetSelection(oids, False)
         Dim flags As New ElvaRen.place_junction_on_selected
         flags.OnCreate(app)
         flags.OnClick()
@@ -58,7 +62,7 @@ Public Class TraceTests
 
     <Fact>
     Public Sub Trace_lists_the_consumers_below_the_flag_and_unchecking_a_feeder_drops_them()
-        Using win = TraceFrom("Fuses")
+        Using win = TraceFrom(LoadMap(), "Fuses", 1)
             Assert.Equal({"Ann/M1", "Bob/<empty>"}, Rows(win).OrderBy(Function(s) s).ToArray())
             Assert.Equal("Filtered Consumer Count = 2", win.Label5.Text)
             Assert.Contains("Consumers:  count= 2", win.ListBox1.Items.Cast(Of String)())
@@ -79,8 +83,15 @@ Public Class TraceTests
     End Sub
 
     <Fact>
+    Public Sub Trace_from_several_flags_lists_the_consumers_below_each()
+        Using win = TraceFrom(LoadMap(), "Consumers", 1, 3)
+            Assert.Equal({"Ann/M1", "Cy/M3"}, Rows(win).OrderBy(Function(s) s).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Trace_from_a_flag_with_no_consumer_below_lists_nothing()
-        Using win = TraceFrom("Switches")
+        Using win = TraceFrom(LoadMap(), "Switches", 1)
             Assert.Empty(Rows(win))
             Assert.Equal("Filtered Consumer Count = 0", win.Label5.Text)
             Assert.Empty(OutageNames())

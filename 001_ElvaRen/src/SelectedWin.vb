@@ -284,6 +284,10 @@ Public Class SelectedWin
         ' A new focus map needs its own SelectionChanged handler; the old map's handler is not
         ' carried over.
         If m_map IsNot m_mxDoc.FocusMap Then
+            If m_map IsNot Nothing Then
+                Dim _oldevents As IActiveViewEvents_Event = CType(m_map, IActiveViewEvents_Event)
+                RemoveHandler _oldevents.SelectionChanged, dSelChangedE
+            End If
             m_map = CType(m_mxDoc.FocusMap, Map)
             Dim m_activeviewevents As IActiveViewEvents_Event = CType(m_map, IActiveViewEvents_Event)
             AddHandler m_activeviewevents.SelectionChanged, dSelChangedE
@@ -298,6 +302,10 @@ Public Class SelectedWin
 #End Region
     Private Sub OnMapsChanged()
         If Not m_map Is m_mxDoc.FocusMap Then
+            If m_map IsNot Nothing Then
+                Dim _oldevents As IActiveViewEvents_Event = CType(m_map, IActiveViewEvents_Event)
+                RemoveHandler _oldevents.SelectionChanged, dSelChangedE
+            End If
             m_map = CType(m_mxDoc.FocusMap, Map)
             Dim m_activeviewevents As IActiveViewEvents_Event = CType(m_map, IActiveViewEvents_Event)
             AddHandler m_activeviewevents.SelectionChanged, dSelChangedE
@@ -470,6 +478,7 @@ Public Class SelectedWin
 
                         sel_rw = sel_crs.NextRow
                     Loop
+                    If Marshal.IsComObject(sel_crs) Then Marshal.ReleaseComObject(sel_crs)
                 End If
             End If
             _lyr = _enumlyr.Next
@@ -607,7 +616,11 @@ Public Class SelectedWin
             Dim _now As DateTime = Now
             Dim _err_obj() As OD_OA.errorObject = _ion.InitiateOutageDetectionEventRequest(_meterlist, _now)
 
-            MsgBox("Request Sent to AMR Server", , "PYXIS OMS")
+            If _err_obj IsNot Nothing AndAlso _err_obj.Length > 0 Then
+                MsgBox("AMR Server returned " & _err_obj.Length.ToString & " error(s)", , "PYXIS OMS")
+            Else
+                MsgBox("Request Sent to AMR Server", , "PYXIS OMS")
+            End If
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -631,10 +644,15 @@ Public Class SelectedWin
         ' used.
         set_conn_str(SqlCon1)
 
-        SqlCon1.Open()
-        ' The command deletes every row of the table, with no filter and no confirmation.
-        SqlComClearPYXIS_AMR.ExecuteNonQuery()
-        SqlCon1.Close()
-        MsgBox("AMR Cleared", , "PYXIS OMS")
+        Try
+            SqlCon1.Open()
+            ' The command deletes every row of the table, with no filter and no confirmation.
+            SqlComClearPYXIS_AMR.ExecuteNonQuery()
+            MsgBox("AMR Cleared", , "PYXIS OMS")
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            SqlCon1.Close()
+        End Try
     End Sub
 End Class

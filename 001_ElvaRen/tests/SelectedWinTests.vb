@@ -17,7 +17,7 @@ Public Class SelectedWinTests
     End Function
 
     <Fact>
-    Public Sub Send_request_sends_the_meters_of_the_filtered_rows_to_the_AMR_server()
+    Public Sub Send_request_sends_the_meters_of_the_filtered_rows_to_the_AMR_server_and_tells_of_the_errors_it_returns()
         Dim log = Env("AMR_TEST_LOG")
         Dim user = "tester-" & Guid.NewGuid().ToString("N")
         Dim settings = ElvaRen.My.MySettings.Default
@@ -48,6 +48,13 @@ Public Class SelectedWinTests
         Assert.Single(sent)
         Assert.Contains(vbTab & "company=Contoso Power" & vbTab, sent(0))
         Assert.Contains(vbTab & "meters=M1001,M1002" & vbTab, sent(0))
+
+        ' A meter the AMR server does not know comes back as an error object, which the user is told of.
+        Using win As New ElvaRen.SelectedWin
+            win.Show()
+            win.Ds_locations_affected1.tbl_locations_affected.Rows.Add("Corner Store", "LOC-1003", "M1003", Nothing, "SUB1", "F1", "LS-105", "A")
+            Assert.Equal("AMR Server returned 1 error(s)", ClickAndCloseMsgBox(win.ToolStripButton1))
+        End Using
     End Sub
 
     <Fact>

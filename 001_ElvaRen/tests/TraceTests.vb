@@ -90,6 +90,21 @@ Public Class TraceTests
     End Sub
 
     <Fact>
+    Public Sub Selection_change_after_switching_the_focus_map_away_and_back_rebuilds_the_list_once()
+        Dim app = LoadMap()
+        Using win = TraceFrom(app, "Fuses", 1)
+            Dim traced = app.Map
+            app.MxDocument.FocusMap = New ESRI.ArcGIS.Carto.MapClass("Other")
+            app.MxDocument.FocusMap = traced
+            Dim before = win.ListBox1.Items.Count
+            traced.FindLayer("Consumers").SetSelection({3}, False)
+            traced.NotifySelectionChanged()
+            Assert.Equal(1, win.ListBox1.Items.Cast(Of String)().Skip(before).Count(Function(s) s = "Map Selection Counts"))
+            Assert.Equal({"Cy/M3"}, Rows(win))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Trace_from_a_flag_with_no_consumer_below_lists_nothing()
         Using win = TraceFrom(LoadMap(), "Switches", 1)
             Assert.Empty(Rows(win))

@@ -220,6 +220,7 @@ IDockableWindowDef.UserData
         Dim j As Integer
         Dim locid As String
         Dim mcount As Integer 'match count
+        Dim processed As Integer = 0
         Dim max As Integer = m_arr.GetUpperBound(0)
         Label5.BackColor = Color.Lime
 
@@ -239,6 +240,7 @@ IDockableWindowDef.UserData
                 ' The trace result becomes the Target Field column for this point.
                 m_arr(j, 1) = rtn
                 Label5.Text = j & " of " & max & " Points Processed"
+                processed = processed + 1
                 ' The per-point order matters. Select, flag, trace, then clear the selection and
                 ' flags, so the next point starts with nothing left over.
                 clear_selection()
@@ -246,8 +248,7 @@ IDockableWindowDef.UserData
                 clear_flags()
             End If
         Next
-        ' After the loop, j is one past the upper bound.
-        Label5.Text = j & " Points Processed"
+        Label5.Text = processed & " Points Processed"
     End Sub
 #End Region
 
@@ -373,10 +374,9 @@ IDockableWindowDef.UserData
         Dim map1 As IMap
         map1 = pMxDoc.FocusMap
         Dim enumLayer As IEnumLayer = map1.Layers(Nothing, True)
-        Dim mapLayerCount As Integer = map1.LayerCount
         Dim layer As ILayer = enumLayer.Next()
         Dim featLayer As IFeatureLayer
-        For layerIndice As Integer = 0 To mapLayerCount - 1
+        Do While Not layer Is Nothing
             ' The match here ignores case, but layer_exists and select_points need an exact match.
             ' That check has already passed by the time this runs.
             If UCase(layer.Name) = UCase(TextBox1.Text) Then
@@ -404,11 +404,12 @@ IDockableWindowDef.UserData
                     feat = pCursor.NextRow()
                     idIndex = idIndex + 1
                 End While
+                If Marshal.IsComObject(pCursor) Then Marshal.ReleaseComObject(pCursor)
 
             End If
             layer = enumLayer.Next()
 
-        Next layerIndice
+        Loop
 
     End Sub
 

@@ -28,6 +28,7 @@ Partial Public Class frm_mtr_check
     Private m_map As ESRI.ArcGIS.Carto.Map
     Private m_mxDocument As MxDocument
     Private m_arr(,) As String
+    Private m_select_failed As Boolean
 
     Public m_maingrid As Long
 
@@ -279,11 +280,13 @@ Partial Public Class frm_mtr_check
                 ' flags are cleared afterwards, so one point's flag never carries into the next
                 ' trace.
                 select_points(False, _locid)
-                put_flag_onpoint()
-                st = run_upstream()
-                ' The trace result is stored beside its source ID in column 1, which fill_ds then
-                ' copies into the grid.
-                m_arr(i, 1) = st
+                If Not m_select_failed Then
+                    put_flag_onpoint()
+                    st = run_upstream()
+                    ' The trace result is stored beside its source ID in column 1, which fill_ds then
+                    ' copies into the grid.
+                    m_arr(i, 1) = st
+                End If
                 Label5.Text = i & " of " & up & " Points Processed"
                 clear_selection()
                 clear_flags()
@@ -350,6 +353,7 @@ Partial Public Class frm_mtr_check
         pMap = pMxDoc.FocusMap
         pActiveView = pMap
         Dim pUID As New UID
+        m_select_failed = False
         Try
             pActiveView.FocusMap.ClearSelection()
             For i = 0 To pMap.LayerCount - 1
@@ -391,6 +395,7 @@ Partial Public Class frm_mtr_check
             End If
 
         Catch ex As System.Runtime.InteropServices.COMException
+            m_select_failed = True
             MsgBox(ex.Message, MsgBoxStyle.OkOnly)
         End Try
     End Sub
@@ -468,6 +473,7 @@ Partial Public Class frm_mtr_check
                     Row = Cursor.NextRow
                     rw_num = rw_num + 1
                 End While
+                If Marshal.IsComObject(Cursor) Then Marshal.ReleaseComObject(Cursor)
 
             End If
             pLayer = pEnumLayer.Next

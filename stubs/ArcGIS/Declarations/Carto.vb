@@ -12,7 +12,7 @@ Namespace ESRI.ArcGIS.Carto
         ReadOnly Property Name As String
         ReadOnly Property LayerCount As Integer
         ReadOnly Property Layer(index As Integer) As ILayer
-        ReadOnly Property Layers(Optional uid As UID = Nothing, Optional recursive As Boolean = False) As IEnumLayer
+        ReadOnly Property Layers(Optional uid As UID = Nothing, Optional recursive As Boolean = True) As IEnumLayer
         Sub ClearSelection()
         ReadOnly Property SelectionCount As Integer
         ReadOnly Property FeatureSelection As ISelection

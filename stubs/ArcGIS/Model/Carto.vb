@@ -47,7 +47,7 @@ Namespace ESRI.ArcGIS.Carto
 
         ''' <summary>Layers in drawing order; with the feature-layer UID only feature layers; recursive descends
         ''' into group layers.</summary>
-        Public ReadOnly Property Layers(Optional uid As UID = Nothing, Optional recursive As Boolean = False) As IEnumLayer Implements IMap.Layers
+        Public ReadOnly Property Layers(Optional uid As UID = Nothing, Optional recursive As Boolean = True) As IEnumLayer Implements IMap.Layers
             Get
                 Dim all = If(recursive, Flatten(TopLayers), TopLayers.AsEnumerable())
                 If uid IsNot Nothing AndAlso uid.Value IsNot Nothing Then

@@ -268,6 +268,7 @@ Partial Public Class frm_mtr_check
     Private Sub run_main()
         Dim i, up As Integer
         Dim _locid, st As String
+        Dim processed As Integer = 0
         up = m_arr.GetUpperBound(0)
         Label5.BackColor = Color.Lime
         For i = 0 To m_arr.GetUpperBound(0)
@@ -288,11 +289,12 @@ Partial Public Class frm_mtr_check
                     m_arr(i, 1) = st
                 End If
                 Label5.Text = i & " of " & up & " Points Processed"
+                processed = processed + 1
                 clear_selection()
                 clear_flags()
             End If
         Next
-        Label5.Text = i & " Points Processed"
+        Label5.Text = processed & " Points Processed"
 
     End Sub
 
@@ -422,18 +424,15 @@ Partial Public Class frm_mtr_check
         Dim Cursor As ICursor
         Dim Row As IRow
 
-        Dim lyr_count As Integer
-        Dim lyr As Integer
         Dim pfeat As IFeatureLayer
         m_map = m_mxDoc.FocusMap
 
         pMxDoc = m_mxDoc
         pMap = pMxDoc.FocusMap
         Dim pEnumLayer As IEnumLayer = pMap.Layers
-        lyr_count = pMap.LayerCount
 
         pLayer = pEnumLayer.Next
-        For lyr = 0 To lyr_count - 1
+        Do While Not pLayer Is Nothing
             If UCase(pLayer.Name) = UCase(TextBox1.Text) Then
                 pfeat = pLayer
                 pDisplayTable = pLayer
@@ -477,7 +476,7 @@ Partial Public Class frm_mtr_check
 
             End If
             pLayer = pEnumLayer.Next
-        Next
+        Loop
 
 
     End Sub

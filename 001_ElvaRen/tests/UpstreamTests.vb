@@ -125,6 +125,22 @@ Public Class UpstreamTests
     End Sub
 
     <Fact>
+    Public Sub Meter_check_finds_an_origin_layer_that_follows_a_group_layer()
+        Dim app = LoadMap()
+        ' The map's layers: a group "Protection" holding Fuses first, Consumers last.
+        Dim group As New GroupLayer("Protection")
+        Dim fuses = app.Map.FindLayer("Fuses"), consumers = app.Map.FindLayer("Consumers")
+        app.Map.TopLayers.Remove(fuses) : group.Children.Add(fuses)
+        app.Map.TopLayers.Remove(consumers) : app.Map.TopLayers.Add(consumers)
+        app.Map.TopLayers.Insert(0, group)
+        consumers.SetSelection({4}, False)
+        Using win = OpenMeterCheck(app, "Consumers")
+            ClickTool(win, win.ToolBarButton4)   ' Run with selected points
+            Assert.Equal({"L4,T2"}, Matches(win))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Meter_check_reports_an_origin_layer_that_does_not_exist()
         Dim app = LoadMap()
         app.Map.FindLayer("Consumers").SetSelection({1}, False)

@@ -219,6 +219,7 @@ Public Class next_upstream
             End If
             pRow = pSelCur.NextRow
         Loop
+        If Marshal.IsComObject(pSelCur) Then Marshal.ReleaseComObject(pSelCur)
 
         Exit Sub
 

@@ -275,10 +275,10 @@ Public Class SelectedWin
         ' subscription to the same object.
         If m_mxDocument IsNot m_app.Document Then
             m_mxDocument = CType(m_app.Document, MxDocument)
-            Dim m_docuemntevents As IDocumentEvents_Event = CType(m_mxDocument, IDocumentEvents_Event)
-            AddHandler m_docuemntevents.NewDocument, dNewDocE
-            AddHandler m_docuemntevents.OpenDocument, dOpenDocE
-            AddHandler m_docuemntevents.MapsChanged, dMapsChangedE
+            Dim m_documentevents As IDocumentEvents_Event = CType(m_mxDocument, IDocumentEvents_Event)
+            AddHandler m_documentevents.NewDocument, dNewDocE
+            AddHandler m_documentevents.OpenDocument, dOpenDocE
+            AddHandler m_documentevents.MapsChanged, dMapsChangedE
         End If
 
         ' A new focus map needs its own SelectionChanged handler; the old map's handler is not

@@ -164,7 +164,7 @@ Public Class next_upstream
 
         Dim pLayers As IEnumLayer
         Dim pLayer As ILayer
-        Dim pFClayerEdgeFlag As IFeatureLayer = Nothing
+        Dim pDeviceLayer As IFeatureLayer = Nothing
         Dim pJunctionSet As ISelectionSet = Nothing
         Dim pSelCur As ICursor = Nothing
 
@@ -182,9 +182,9 @@ Public Class next_upstream
             ' Layer names match case-insensitively; the loop stops at the first matching layer
             ' whose selection is not empty.
             If UCase(pLayer.Name) = UCase(layer_nm) Then
-                pFClayerEdgeFlag = pLayer
-                If Not pFClayerEdgeFlag Is Nothing Then
-                    Dim pFeatSelect As IFeatureSelection = pFClayerEdgeFlag
+                pDeviceLayer = pLayer
+                If Not pDeviceLayer Is Nothing Then
+                    Dim pFeatSelect As IFeatureSelection = pDeviceLayer
                     pJunctionSet = pFeatSelect.SelectionSet
                     If pJunctionSet.Count <> 0 Then Exit While 'this breaks out of the while loop
 
@@ -205,7 +205,7 @@ Public Class next_upstream
 
 
         Do While Not pRow Is Nothing
-            lName = pFClayerEdgeFlag.Name
+            lName = pDeviceLayer.Name
             If UCase(lName) = UCase(layer_nm) Then
                 ' A DBNull value becomes an empty string.
                 If IsDBNull(pRow.Value(pRow.Fields.FindField(up_field))) Then

@@ -31,7 +31,7 @@ Public Class run_trace
     Private m_tracflowsolver As ITraceFlowSolver
     Private m_pResultJunctions As IEnumNetEID
     Private m_pResultEdges As IEnumNetEID
-    Private hook2 As Object
+    Private m_hook As Object
 
 #Region "COM GUIDs"
     Public Const ClassId As String = "DD678A99-2C16-479D-AE2A-E183BEB3626D"
@@ -100,7 +100,7 @@ Public Class run_trace
         Dim pNetworkAnalysisResults As INetworkAnalysisExtResults
         Dim pGeometricNetwork As IGeometricNetwork
         Dim pUtilityNetwork As IUtilityNetwork
-        Dim pTraceFlowSolverGEN As INetSolver
+        Dim pNetSolver As INetSolver
         Dim lFlagIndex As Integer
         Dim lEdgeFlagCount As Integer
         Dim lJunctionFlagCount As Integer
@@ -123,21 +123,21 @@ Public Class run_trace
         If pGeometricNetwork Is Nothing Then Exit Sub
         pUtilityNetwork = pGeometricNetwork.Network
         ' A new solver per run, tied to the current network.
-        pTraceFlowSolverGEN = New TraceFlowSolver
-        pTraceFlowSolverGEN.SourceNetwork = pUtilityNetwork
+        pNetSolver = New TraceFlowSolver
+        pNetSolver.SourceNetwork = pUtilityNetwork
         pNetworkAnalysisExtBarriers = m_netw
 
         ' Barriers are taken from those placed in the extension, so they stop the trace here too.
         pNetworkAnalysisExtBarriers.CreateElementBarriers(pJunctionBarriers, pEdgeBarriers)
         pNetworkAnalysisExtBarriers.CreateSelectionBarriers(pSelectionSetBarriers)
 
-        pTraceFlowSolverGEN.ElementBarriers(esriElementType.esriETEdge) = pEdgeBarriers
-        pTraceFlowSolverGEN.ElementBarriers(esriElementType.esriETJunction) = pJunctionBarriers
+        pNetSolver.ElementBarriers(esriElementType.esriETEdge) = pEdgeBarriers
+        pNetSolver.ElementBarriers(esriElementType.esriETJunction) = pJunctionBarriers
 
         ' Selection-set barriers are applied alongside the element barriers.
-        pTraceFlowSolverGEN.SelectionSetBarriers = pSelectionSetBarriers
+        pNetSolver.SelectionSetBarriers = pSelectionSetBarriers
 
-        pTraceFlowSolver = pTraceFlowSolverGEN
+        pTraceFlowSolver = pNetSolver
         pNetworkAnalysisExtFlags = m_netw
         lEdgeFlagCount = pNetworkAnalysisExtFlags.EdgeFlagCount
         lJunctionFlagCount = pNetworkAnalysisExtFlags.JunctionFlagCount
@@ -246,7 +246,7 @@ Public Class run_trace
             If TypeOf hook Is IApplication Then
                 Dim pUID As New UID
                 ' The hook is kept so OnClick can restore the application reference.
-                hook2 = hook
+                m_hook = hook
                 m_pApp = CType(hook, IApplication)
 
                 m_pMxDoc = m_pApp.Document
@@ -255,7 +255,7 @@ Public Class run_trace
 
 
                 'Find the Network extension
-                m_netw = CType(m_pApp.FindExtensionByCLSID(CType(pUID, UID)), IUtilityNetworkAnalysisExt)
+                m_netw = CType(m_pApp.FindExtensionByCLSID(pUID), IUtilityNetworkAnalysisExt)
 
                 m_results = CType(m_netw, INetworkAnalysisExtResults)
             End If
@@ -265,11 +265,11 @@ Public Class run_trace
 
     Public Overrides Sub OnClick()
         Dim frm As New SelectedWin
-        ' m_pApp is always re-taken from hook2 here, the object passed to OnCreate.
+        ' m_pApp is always re-taken from m_hook here, the object passed to OnCreate.
         m_pApp = Nothing
 
         If m_pApp Is Nothing Then
-            m_pApp = hook2
+            m_pApp = m_hook
         End If
 
         Call frm.OnCreate(m_pApp)

@@ -55,7 +55,6 @@ Module Mdl_Subs_Functions
                                 expression.SetContext(nsmgr)
                                 Dim nodes As System.Xml.XPath.XPathNodeIterator = navigator.Select(expression)
                                 nodes.MoveNext()
-                                Dim test As String = nodes.Current.Name
                                 Return nodes.Current.Value.ToString
                             End If
                         Case "address"

@@ -60,8 +60,6 @@ Public Class SelectedWin
     Private dSelChangedE As IActiveViewEvents_SelectionChangedEventHandler
     Private dFocusMapChangedE As IActiveViewEvents_FocusMapChangedEventHandler
 
-    Dim dv3 As DataView
-
 #End Region
 
 #Region "Regular Methods"
@@ -373,7 +371,6 @@ Public Class SelectedWin
 
         Dim _enumlyr As IEnumLayer
         _enumlyr = _mp.Layers(_uid, True)
-        Dim _lyrcounter As Integer = _mp.LayerCount
         _lyr = _enumlyr.Next
 
         Do Until _lyr Is Nothing
@@ -397,7 +394,6 @@ Public Class SelectedWin
                 ' The layer name is compared without regard to case.
                 If UCase(_lyr.Name) = UCase(l_name) Then 'INDIVIDUAL RECORDS SELECTED
 
-                    Dim _lf As IFeatureLayer = _lyr
                     Dim d_ As IDisplayTable = _lyr
                     ' The display table's selection is used, so field lookups run against the
                     ' fields the layer displays.

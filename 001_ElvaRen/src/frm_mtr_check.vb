@@ -424,7 +424,6 @@ Partial Public Class frm_mtr_check
         Dim Cursor As ICursor
         Dim Row As IRow
 
-        Dim pfeat As IFeatureLayer
         m_map = m_mxDoc.FocusMap
 
         pMxDoc = m_mxDoc
@@ -434,7 +433,6 @@ Partial Public Class frm_mtr_check
         pLayer = pEnumLayer.Next
         Do While Not pLayer Is Nothing
             If UCase(pLayer.Name) = UCase(TextBox1.Text) Then
-                pfeat = pLayer
                 pDisplayTable = pLayer
                 SelectionSet = pDisplayTable.DisplaySelectionSet
                 SelectionSet.Search(Nothing, False, Cursor)
@@ -449,12 +447,6 @@ Partial Public Class frm_mtr_check
                 Dim rw_num As Integer
 
                 While Not Row Is Nothing
-
-                    Dim _field_index As Integer
-                    _field_index = Row.Fields.FindField(TextBox2.Text)
-
-                    Dim tmp As Object
-                    tmp = Row.Value(_field_index)
 
                     ' A null field value is stored as an empty ID, so that point is skipped later.
                     If IsDBNull(Row.Value(Row.Fields.FindField(TextBox2.Text))) Then

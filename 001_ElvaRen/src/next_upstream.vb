@@ -30,7 +30,6 @@ Public Class next_upstream
     Private m_pApp As IApplication
     Private m_pMxDoc As IMxDocument
     Private pmap As IMap
-    Private t As IJunctionFeature
     Private m_results As INetworkAnalysisExtResults
     Private m_lyr As String
     Private m_fld As String
@@ -108,20 +107,15 @@ Public Class next_upstream
         On Error GoTo ErrHandler
 
         ' If executing the trace task from the toolbar, the feature selection is cleared
-        Dim pFlagDisplay As INetworkAnalysisExtFlags
         m_pMxDoc.FocusMap.ClearSelection()
 
         'If you allow multiple flags, you must keep track of the junction flag EID
         'so it can be excluded for subsequent traces.
         m_lJuncEID = -1
 
-        Dim lNumFlags As Long
-        Dim lCtr As Long
         Dim pTraceFlowSolver As ITraceFlowSolver
         Dim pEnumNetEID As IEnumNetEID
         Dim pEnumEdgeEID As IEnumNetEID
-
-        Dim pJunctionFlagItem As IFlagDisplay
 
         'Define an ITraceFlowSolver interface for the UtilityNetwork's network.
         'Add a barrier on each junction found by the first trace
@@ -151,10 +145,6 @@ Public Class next_upstream
         pResultsDisplay = m_pUtilityNetworkAnalysisExt
         ' Removes the previous trace's results so the selection reflects only this run.
         pResultsDisplay.ClearResults()
-        pFlagDisplay = m_pUtilityNetworkAnalysisExt
-        lNumFlags = pFlagDisplay.EdgeFlagCount + pFlagDisplay.JunctionFlagCount
-        If lNumFlags > 1 Then
-        End If
         ' Must be set before CreateSelection so results become a feature selection, which the
         ' layer loop below reads.
         pResultsDisplay.ResultsAsSelection = True
@@ -172,12 +162,6 @@ Public Class next_upstream
 
         pLayers = pmap.Layers(Nothing, True)
         pLayer = pLayers.Next
-        Dim pColor As IRgbColor = New RgbColor
-        With pColor
-            .Red = 240
-            .Green = 235
-            .Blue = 39
-        End With
         While Not pLayer Is Nothing
             ' Layer names match case-insensitively; the loop stops at the first matching layer
             ' whose selection is not empty.
@@ -197,7 +181,6 @@ Public Class next_upstream
         If pJunctionSet Is Nothing Then Exit Sub
         pJunctionSet.Search(Nothing, False, pSelCur)
         Dim pRow As IRow
-        Dim pFeat As IFeature
         pRow = pSelCur.NextRow
         Dim pFieldString As String
 
@@ -317,15 +300,11 @@ ErrHandler:
         Dim pFeatureLayer As IFeatureLayer
         Dim pElementBarriers As INetElementBarriers
         Dim pNAExtBarriers As INetworkAnalysisExtBarriers
-        Dim pCurEdge As Long
         Dim alBarriers() As Long
         Dim lCtr As Integer
         Dim lCount As Long
         Dim lIndex As Long
         Dim lFCID As Long 'because I am working with a trace from the junctions, only get the edge feature classes that are visible
-        Dim lEdgeFlagCount As Long
-        Dim pEIDHelper As IEIDHelper
-        Dim pEIDInfo As IEIDInfo 'used to get the SourceIDs needed in my QueryIDs if you use the EIDHelper method
         Dim lCtr3 As Integer
         Dim lUserClassID As Long
         Dim lUserID As Long
@@ -450,9 +429,6 @@ ErrHandler:
         End If
 
 
-        Dim lEIDHelper As IEIDHelper
-        Dim pEnumNetEID As IEnumNetEID
-        Dim pJuncElement As IJunctionElement
 
         pTraceTasks = m_pUtilityNetworkAnalysisExt
         ' Copies the extension's indeterminate-flow setting so this trace follows the same rule as

@@ -232,14 +232,6 @@ Namespace ESRI.ArcGIS.Geodatabase
         Function FindEdgeEID(point As IPoint) As Integer
     End Interface
 
-    <ComImport(), Guid("94781D30-95DD-52CB-9FC9-17E2D6C149C3")>
-    Public Interface IJunctionFeature
-    End Interface
-
-    <ComImport(), Guid("FA98A7E2-A394-563D-B935-FDC4143AC8F7")>
-    Public Interface IJunctionElement
-    End Interface
-
     ' ---- enums ----
     Public Enum esriFeatureType
         esriFTSimple = 1

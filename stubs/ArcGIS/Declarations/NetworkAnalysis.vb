@@ -67,14 +67,6 @@ Namespace ESRI.ArcGIS.NetworkAnalysis
         Sub GetNearestJunction(location As IPoint, <Out()> ByRef nearestJunctionEID As Integer, <Out()> ByRef nearestLocation As IPoint)
     End Interface
 
-    <ComImport(), Guid("BF79FC78-35E5-5F8C-A844-792C618042F3")>
-    Public Interface IEIDHelper
-    End Interface
-
-    <ComImport(), Guid("7A6DC09B-0179-5819-9B5D-47D9D0A4C459")>
-    Public Interface IEIDInfo
-    End Interface
-
     ''' <summary>The trace solver: INetSolver, ITraceFlowSolver, ITraceFlowSolverGEN.</summary>
     <ComImport(), Guid("6E5F7FB7-A330-5DC1-A354-4783EFDC4B46"), CoClass(GetType(TraceFlowSolverClass))>
     Public Interface TraceFlowSolver

@@ -414,7 +414,7 @@ Namespace ESRI.ArcGIS.StandIn
     ''' <summary>A feature of a junction layer of the geometric network.</summary>
     Public Class JunctionFeature
         Inherits Feature
-        Implements INetworkFeature, IJunctionFeature
+        Implements INetworkFeature
 
         Public Sub New(owner As FeatureClass, oid As Integer)
             MyBase.New(owner, oid)

@@ -177,7 +177,7 @@ Public Class run_trace
         End If
 
         'Now do the trace - gather junction and edge flags and put them into a selection
-        For lFlagIndex = 0 To lEdgeFlagCount - 1
+        If lEdgeFlagCount > 0 Then
             ' All edge flags are set as origins together, so the trace covers every flag.
             CType(pTraceFlowSolver, ITraceFlowSolverGEN).PutEdgeOrigins(pEdgeFlags)
             pTraceTasks = m_netw
@@ -209,9 +209,9 @@ Public Class run_trace
             ' Results are shown as a map selection rather than as drawn graphics.
             pNetworkAnalysisResults.ResultsAsSelection = True
             pNetworkAnalysisResults.CreateSelection(m_pResultJunctions, m_pResultEdges)
-        Next
+        End If
 
-        For lFlagIndex = 0 To lJunctionFlagCount - 1
+        If lJunctionFlagCount > 0 Then
             CType(pTraceFlowSolver, ITraceFlowSolverGEN).PutJunctionOrigins(pJunctionFlags)
             pTraceTasks = m_netw
             pFlowElements = pTraceTasks.TraceFlowElements
@@ -237,7 +237,7 @@ Public Class run_trace
             pNetworkAnalysisResults = m_netw
             pNetworkAnalysisResults.ResultsAsSelection = True
             pNetworkAnalysisResults.CreateSelection(m_pResultJunctions, m_pResultEdges)
-        Next
+        End If
     End Sub
 
     Public Overrides Sub OnCreate(ByVal hook As Object)

@@ -300,12 +300,11 @@ ErrHandler:
         Dim pFeatureLayer As IFeatureLayer
         Dim pElementBarriers As INetElementBarriers
         Dim pNAExtBarriers As INetworkAnalysisExtBarriers
-        Dim alBarriers() As Long
+        Dim alBarriers() As Integer
         Dim lCtr As Integer
         Dim lCount As Long
         Dim lIndex As Long
         Dim lFCID As Long 'because I am working with a trace from the junctions, only get the edge feature classes that are visible
-        Dim lCtr3 As Integer
         Dim lUserClassID As Long
         Dim lUserID As Long
         Dim lUserSubID As Long
@@ -347,10 +346,9 @@ ErrHandler:
 NextIndex:
             Next
             If lCount > 0 Then
-                'Only set barriers to the feature layer class if some exist
-                For lCtr3 = 0 To lCount - 1
-                    pElementBarriers.SetBarriers(lFCID, lCount, alBarriers(lCtr3))
-                Next
+                'Only set barriers to the feature layer class if some exist; one call hands over the whole
+                'array, read from its first element
+                pElementBarriers.SetBarriers(lFCID, lCount, alBarriers(0))
                 ' The same barrier object is shared by all layers and reassigned to the solver
                 ' after each layer that has matches.
                 pNetSolver.ElementBarriers(esriElementType.esriETJunction) = pElementBarriers

@@ -75,7 +75,8 @@ Namespace ESRI.ArcGIS.NetworkAnalysis
         Public Property UserSubID As Integer Implements INetFlag.UserSubID
     End Class
 
-    ''' <summary>Element barriers: user IDs per feature class. SetBarriers adds the one ID it is handed.</summary>
+    ''' <summary>Element barriers: user IDs per feature class. SetBarriers sets a class's barriers to the idCount IDs
+    ''' that start at userIDs (the first element of an array, as the COM method reads them).</summary>
     Public Class NetElementBarriersClass
         Implements NetElementBarriers
 
@@ -85,7 +86,10 @@ Namespace ESRI.ArcGIS.NetworkAnalysis
         Public Property Network As INetwork Implements INetElementBarriers.Network
 
         Public Sub SetBarriers(userClassID As Integer, idCount As Integer, ByRef userIDs As Integer) Implements INetElementBarriers.SetBarriers
-            Barriers.Add(New KeyValuePair(Of Integer, Integer)(userClassID, userIDs))
+            Barriers.RemoveAll(Function(kv) kv.Key = userClassID)
+            For i = 0 To idCount - 1
+                Barriers.Add(New KeyValuePair(Of Integer, Integer)(userClassID, System.Runtime.CompilerServices.Unsafe.Add(userIDs, i)))
+            Next
         End Sub
     End Class
 

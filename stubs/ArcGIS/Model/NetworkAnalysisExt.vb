@@ -193,9 +193,9 @@ Namespace ESRI.ArcGIS.StandIn
         Private Function ElementBarriers(placed As IEnumerable(Of IFlagDisplay), type As esriElementType) As INetElementBarriers
             If Network Is Nothing OrElse Not placed.Any() Then Return Nothing
             Dim b As New NetElementBarriersClass With {.ElementType = type, .Network = Network.Network}
-            For Each d In placed
-                Dim fid = d.FID
-                b.SetBarriers(d.FeatureClassID, 1, fid)
+            For Each g In placed.GroupBy(Function(d) d.FeatureClassID)
+                Dim fids = g.Select(Function(d) d.FID).ToArray()
+                b.SetBarriers(g.Key, fids.Length, fids(0))
             Next
             Return b
         End Function

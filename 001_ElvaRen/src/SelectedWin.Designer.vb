@@ -438,7 +438,7 @@ Partial Class SelectedWin
         '
         'SqlCon1
         '
-        Me.SqlCon1.ConnectionString = "Data Source=dbhost.example\OMSSERVER;Initial Catalog=OMS_Version3;User ID=sa"
+        Me.SqlCon1.ConnectionString = "Data Source=dbhost.example\OMSSERVER;Initial Catalog=OMS_Version3"
         Me.SqlCon1.FireInfoMessageEventOnUserErrors = False
         '
         'SqlComClearPYXIS_AMR

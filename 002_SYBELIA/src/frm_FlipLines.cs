@@ -381,6 +381,7 @@ namespace SYBELIA
         /// </summary>
         public void FlipLinesToMatchFlow()
         {
+            ESRI.ArcGIS.Editor.IEditor pOpEditor = null;
             try
             {
                 this.Cursor = Cursors.WaitCursor;
@@ -448,6 +449,7 @@ namespace SYBELIA
                         //Start Edit Operation
                         pEditor.StopOperation("Stop");
                         pEditor.StartOperation();
+                        pOpEditor = pEditor;
 
 
                         //Setup counter of updated lines
@@ -481,8 +483,10 @@ namespace SYBELIA
                             if (mdl_GIS_EA_Globals.g_pMap.SelectionCount == 0)
                             {
                                 MessageBox.Show("Nothing Selected.");
-                                pEditor.StopOperation("Flip Lines To Match Flow"); // close the operation opened above before leaving
-                                return;
+                                // The run goes on with the next substation; the operation is closed
+                                // and the count shown after the loop.
+                                if (Marshal.IsComObject(fCursor)) Marshal.ReleaseComObject(fCursor);
+                                continue;
                             }
 
                             //Setup counter for progress bar refresh
@@ -648,6 +652,7 @@ namespace SYBELIA
 
                         //Stop Edit Operation
                         pEditor.StopOperation("Flip Lines To Match Flow");
+                        pOpEditor = null;
                         Interaction.MsgBox(cntr + " features flipped." + '\r' + '\r' + "Don't forget to save your edits!", MsgBoxStyle.OkOnly, "Flip Lines To Match Flow");
                         if (errorCnt > 0)
                         {
@@ -675,7 +680,10 @@ namespace SYBELIA
             }
             catch (Exception ex)
             {
-                MessageBox.Show("Error: Flip Lines" + ex.Message);}
+                // The lines flipped before the failure stay flipped (and listed for export), so
+                // their operation is closed and their count shown.
+                if (pOpEditor != null) pOpEditor.StopOperation("Flip Lines To Match Flow");
+                MessageBox.Show("Error: Flip Lines" + ex.Message + '\r' + '\r' + ListOfFlippedLines.Count + " features flipped.");}
             finally
             {
                 this.Cursor = Cursors.Arrow;

@@ -391,9 +391,11 @@ namespace SYBELIA
 				string mFieldDescTmp = ParseFieldName(mConNoTmp, 0);
 
 				string NumString;
+				// No phase is read from the data, so the flags stand for all three phases (code 7), as the
+				// other devices give for this option.
 				bool UpperPhaseBool = true;
 				bool LowerPhaseBool = true;
-				bool NandPhaseBool = true;
+				bool NandPhaseBool = false;
 				System.Data.DataRowView drow;
 				ESRI.ArcGIS.Geometry.IGeometry latShape;
 				ESRI.ArcGIS.Geometry.IGeometry longShape;
@@ -504,9 +506,11 @@ namespace SYBELIA
 				string mFieldDescTmp = ParseFieldName(mConNoTmp, 0);
 
 				string NumString;
+				// No phase is read from the data, so the flags stand for all three phases (code 7), as the
+				// other devices give for this option.
 				bool UpperPhaseBool = true;
 				bool LowerPhaseBool = true;
-				bool NandPhaseBool = true;
+				bool NandPhaseBool = false;
 				System.Data.DataRowView drow;
 				ESRI.ArcGIS.Geometry.IGeometry latShape;
 				ESRI.ArcGIS.Geometry.IGeometry longShape;

@@ -49,6 +49,7 @@ namespace SYBELIA.Tests
         {
             ["Sub Layer Name"] = ("Subs", false), ["Sub Section ID"] = ("ID", true), ["Sub Number"] = ("ID", true),
             ["PC1 Layer Name"] = ("Lines", false), ["PC1 Section ID"] = ("ID", true), ["PC1 Section Type"] = ("0", false), ["PC1 Phase Config"] = ("PHASE", true),
+            ["Rcl Layer Name"] = ("Fuses", false), ["Rcl Section ID"] = ("ID", true), ["Rcl Phase Config"] = (mdl_GIS_EA_Globals.cPhaseSameAsDescription, true),
             ["F Layer Name"] = ("Fuses", false), ["F Section ID"] = ("ID", true), ["F Phase Config"] = ("PHASE", true),
             ["Con Layer Name"] = ("Consumers", false), ["Con Section ID"] = ("ID", true), ["Con Phase Config"] = ("PHASE", true),
             ["Sw Layer Name"] = ("Switches", false), ["Sw Section ID"] = ("ID", true), ["Sw Status"] = ("STATUS;OPEN;CLOSED", true),
@@ -134,6 +135,14 @@ namespace SYBELIA.Tests
                 Assert.Single(Ui.Answering(() => w.WriteSTDButton.PerformClick()));
                 rows = Rows(w);
                 Assert.Equal(("O", "O"), ((string)rows["SwW1-A"]["X9"], (string)rows["SwW1-B"]["X9"]));
+
+                // Phase based on descriptions: reclosers and fuses, which have no phase data, get all three phases.
+                w.DataSetSetup1.DataTableSetup.Select("Constant = 'F Phase Config'")[0]["Value"] = mdl_GIS_EA_Globals.cPhaseSameAsDescription;
+                Tick(w.TreeViewSubs, "S1");
+                Tick(w.TreeViewSelectEquip, "Substations", "Primary Conductors (1)", "Reclosers", "Fuses");
+                Assert.Empty(Ui.Answering(() => w.WriteSTDButton.PerformClick()));
+                rows = Rows(w);
+                Assert.Equal(("7", "7"), (rows["RclF1"]["A3"], rows["FF1"]["A3"]));
             }
         }
         // The user drags a map equipment node onto a model equipment node.

@@ -119,12 +119,12 @@ namespace SYBELIA
             }
             catch (Exception ex)
             {
-
+                // A failure part way leaves the selection incomplete, so it is told before "Done".
+                System.Windows.Forms.MessageBox.Show("Error: Flow Check " + ex.Message);
             }
             finally
             {
-                // This runs after a normal finish, an early return or a swallowed exception, so
-                // "Done" alone does not mean every layer was walked.
+                // This runs after a normal finish, an early return or an error.
                 System.Windows.Forms.MessageBox.Show("Done");
             }
         }

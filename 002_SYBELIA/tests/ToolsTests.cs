@@ -175,6 +175,16 @@ namespace SYBELIA.Tests
                 Assert.Equal(new[] { "Done" }, Ui.Answering(() => frm.BtnFlowCheck.PerformClick()));
             }
             Assert.Equal(new[] { "Primary: 5" }, Saved(app).Descendants("select").Select(s => s.Attribute("layer").Value + ": " + s.Attribute("oids").Value));
+
+            // A checked layer removed from a map that ends with a group layer: the run tells that it failed part way.
+            using (var frm = new frm_FlowCheck())
+            {
+                frm.Show();
+                Ui.Tick(frm.TreeViewLine, "ALL LINE LAYERS");
+                app.Map.TopLayers.Remove(app.Map.FindLayer("Drops"));
+                app.Map.TopLayers.Add(new GroupLayer("Basemap"));
+                Assert.StartsWith("Error: Flow Check", Ui.Answering(() => frm.BtnFlowCheck.PerformClick()).First());
+            }
         }
 
         [Fact]

@@ -356,6 +356,8 @@ namespace SYBELIA
             }
             catch (Exception ex)
             {
+                // Closed so that the next system's update can open it again.
+                SqlCon1.Close();
                 MessageBox.Show(ex.Message);
             }
         }

@@ -537,7 +537,7 @@ namespace SYBELIA
 			}
 			catch (Exception ex)
 			{
-				MessageBox.Show(ex.Message + " Method Add Child Element Data");
+				throw new Exception(ex.Message + " Method Add Child Element Data", ex);
 			}
 		}
 
@@ -605,7 +605,10 @@ namespace SYBELIA
 			}
 			catch (Exception ex)
 			{
-				MessageBox.Show(ex.Message + " Add Children to Database");
+				// Closed so the connection can be opened again; the error goes on to the Process
+				// method, which shows it and records the job as Failed.
+				SqlCon1.Close();
+				throw new Exception(ex.Message + " Add Children to Database", ex);
 			}
 		}
 
@@ -668,7 +671,7 @@ namespace SYBELIA
 			}
 			catch (Exception ex)
 			{
-				MessageBox.Show(ex.Message);
+				throw;
 			}
 		}
 
@@ -787,7 +790,9 @@ namespace SYBELIA
 			}
 			catch (Exception ex)
 			{
-				MessageBox.Show(ex.Message);
+				// As in AddChildrenToDatabase: closed, and passed on so the job is recorded as Failed.
+				SqlCon1.Close();
+				throw;
 			}
 		}
 
@@ -867,6 +872,8 @@ namespace SYBELIA
 
 			catch (Exception ex)
 			{
+				// Closing the connection also closes a reader left open by the consumer counts.
+				SqlCon1.Close();
 				MessageBox.Show(ex.Message);
 			}
 		}
@@ -882,13 +889,16 @@ namespace SYBELIA
 			SqlDataReader thisReader;
 			System.Collections.Generic.List<string> lstSectDevices = new System.Collections.Generic.List<string>();
 			string tmpGetCMDText = SqlComGetConsumerCounts.CommandText;
+			string tmpGetIDsText = sqlComGetSectDeviceIDs.CommandText;
 
 			try
 			{
 				#region [Get Object IDs]
 				// The valid device types come from tbl_sectionalizing_devices and are joined
-				// without the Where portion, so they fit inside the IN(...) list.
-				sqlComGetSectDeviceIDs.CommandText += GetWhereStatement(_substationList, "SubstationID", true) + " And modeltype IN(" + GetWhereStatement(GetValidSectDevices(), "", false) + ")";
+				// without the Where portion, so they fit inside the IN(...) list. With no
+				// substations there is no Where clause for them to follow, so they start it.
+				string strSubstationWhere = GetWhereStatement(_substationList, "SubstationID", true);
+				sqlComGetSectDeviceIDs.CommandText += strSubstationWhere + (strSubstationWhere == "" ? " Where" : " And") + " modeltype IN(" + GetWhereStatement(GetValidSectDevices(), "", false) + ")";
 				thisReader = sqlComGetSectDeviceIDs.ExecuteReader();
 				while (thisReader.Read())
 				{
@@ -980,13 +990,16 @@ namespace SYBELIA
 			}
 			catch (Exception ex)
 			{
-				MessageBox.Show(ex.Message);
+				// Passed on to TransferInNewModel, which shows it and stops before it replaces the
+				// live consumer counts with an incomplete holder table.
+				throw;
 			}
 			finally
 			{
-				// The base query text is restored even on failure, so the next call appends to the
-				// original text.
+				// The base query texts are restored even on failure, so the next call appends to
+				// the original texts.
 				SqlComGetConsumerCounts.CommandText = tmpGetCMDText;
+				sqlComGetSectDeviceIDs.CommandText = tmpGetIDsText;
 			}
 		}
 

@@ -163,6 +163,23 @@ namespace SYBELIA.Tests
         }
 
         [Fact]
+        public void A_job_whose_rows_the_server_does_not_take_is_recorded_as_failed()
+        {
+            using (var wizard = NewWizard())
+            {
+                // A recloser row without its Guid: the server refuses the row (ID is NOT NULL).
+                var elements = new Ds_Process_Elements();
+                var row = elements.tbl_element_data.NewRow();
+                row["ElementID"] = "Rcl3";
+                elements.tbl_element_data.Rows.Add(row);
+                var job = new cmp_pyxis_model_update(mdl_GIS_EA_Globals.GetConnectionString(Env("PYXIS_TEST_SQL"), "PYXIS")) { Mycaller = wizard };
+                Assert.Single(Ui.Answering(() => job.ProcessRecloserElements(elements, new List<string>())));
+                Assert.Equal(cmp_pyxis_model_update.UpdateCompleteState.Failed, job.ProcessReclosersStatus);
+                Assert.Equal(ConnectionState.Closed, Field<SqlConnection>(job, "SqlCon1").State);
+            }
+        }
+
+        [Fact]
         public void A_star_in_an_element_ID_or_an_unknown_parent_stops_the_update()
         {
             string sql = Env("PYXIS_TEST_SQL"), last = "SELECT COUNT(*), MAX(rowid) FROM tbl_system_model_elements";
